@@ -8,18 +8,32 @@ Imports Xunit
 
 ''' <summary>
 ''' Runs the configurator as My.Application does, on a UI thread of its own and in a fresh working
-''' directory, and lets a test read its window and answer its dialogs.
+''' directory, with the meter stand-in on a pseudo-terminal linked there as COM1 when meter
+''' arguments are given, and lets a test read its window and answer its dialogs.
 ''' </summary>
 Friend Class Session
     Implements IDisposable
 
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Public ReadOnly Form As SelbeTra
+    Public ReadOnly MeterLog As New List(Of String)
     Private ReadOnly ui As Thread
+    Private ReadOnly processes As New List(Of Process)
 
-    Public Sub New(Optional language As String = "Rus")
+    Public Sub New(Optional meter As String = Nothing, Optional language As String = "Rus")
         Directory.CreateDirectory(Folder)
         Environment.CurrentDirectory = Folder
+        If meter IsNot Nothing Then
+            Run("socat", "pty,raw,echo=0,link=COM1 pty,raw,echo=0,link=meter")
+            WaitFor(Function() File.Exists("COM1") AndAlso File.Exists("meter"))
+            Dim stub = Run("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Meter.exe") & " meter " & meter)
+            AddHandler stub.OutputDataReceived, Sub(sender, e)
+                                                    SyncLock MeterLog
+                                                        MeterLog.Add(e.Data)
+                                                    End SyncLock
+                                                End Sub
+            stub.BeginOutputReadLine()
+        End If
         If language IsNot Nothing Then My.Settings.Language = language
         My.Settings.ComPortKLine = "COM1"
         ui = New Thread(Sub() Call New My.MyApplication().Run(New String() {}))
@@ -27,6 +41,19 @@ Friend Class Session
         ui.Start()
         Form = WaitFor(Function() Application.OpenForms.OfType(Of SelbeTra)().FirstOrDefault())
     End Sub
+
+    Private Function Run(program As String, arguments As String) As Process
+        Dim started = Process.Start(New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        processes.Add(started)
+        Return started
+    End Function
+
+    ''' <summary>The lines the stand-in printed so far, one per request it handled.</summary>
+    Public Function MeterLines() As String()
+        SyncLock MeterLog
+            Return MeterLog.ToArray()
+        End SyncLock
+    End Function
 
     Public Shared Function WaitFor(Of T)(condition As Func(Of T), Optional seconds As Integer = 30) As T
         Dim deadline = DateTime.Now.AddSeconds(seconds)
@@ -74,6 +101,10 @@ Friend Class Session
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         If ui.IsAlive Then OnUi(Sub() Form.Close())
         ui.Join(10000)
+        For Each p In Enumerable.Reverse(processes)
+            p.Kill()
+            p.WaitForExit()
+        Next
         Environment.CurrentDirectory = Path.GetTempPath()
         Directory.Delete(Folder, True)
     End Sub
