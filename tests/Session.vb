@@ -65,6 +65,12 @@ Friend Class Session
         Loop
     End Function
 
+    ''' <summary>The number after the last ": " of a label's text, or -1 while it shows none.</summary>
+    Public Shared Function Number(text As String) As Decimal
+        Dim value As Decimal
+        Return If(Decimal.TryParse(text.Substring(text.LastIndexOf(": ") + 2), value), value, -1D)
+    End Function
+
     Public Function OnUi(Of T)(read As Func(Of T)) As T
         Return CType(Form.Invoke(read), T)
     End Function
