@@ -63,7 +63,7 @@ Partial Public Class SelbeTra
 
         GroupBox27.Text = "Digital Output"
         Label15.Text = "Automatic Data Producing Mode: "
-        cbReshimOmni.Text = "Do not produce"
+        cbReshimOmni.Text = "Not to produce"
         Label16.Text = "s."
         Label17.Text = "Data Producing Interval: "
         Label18.Text = "TMS Address"

@@ -234,7 +234,7 @@ Partial Public Class SelbeTra
             End If
             If (bufferEEPROM(493) And 3) = 1 Then
                 If tsmiRu.Checked = True Then cbReshimOmni.Text = "Не выдавать"
-                If tsmiEn.Checked = True Then cbReshimOmni.Text = "Do not produce"
+                If tsmiEn.Checked = True Then cbReshimOmni.Text = "Not to produce"
             End If
             If (bufferEEPROM(493) And 3) = 2 Then
                 If tsmiRu.Checked = True Then cbReshimOmni.Text = "Выдавать в символьном виде"

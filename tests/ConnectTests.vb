@@ -7,7 +7,8 @@ Public Class ConnectTests
     Public Sub StartIdentifiesTheMeterAndReadsItsConfiguration(type As String, model As String, serial As String)
         Using s As New Session("--type " & type)
             Dim f = s.Form
-            s.WaitFor(Function() s.OnUi(Function() f.lbDataKalibr.Text) = "Дата изготовления: 2026.7.15")
+            s.WaitForRead()
+            Assert.Equal("Дата изготовления: 2026.7.15", s.OnUi(Function() f.lbDataKalibr.Text))
             Assert.Equal({model, serial, "Аппаратная версия: 2.0", "Версия прошивки: 3.0", "Версия протокола: 2.0"},
                          s.OnUi(Function() {f.lbModel.Text, f.lbSerNom.Text, f.lbVerHard.Text, f.lbVerFirm.Text, f.lbVerProt.Text}))
             ' The Конфигурация tab, then the Настройки tab.

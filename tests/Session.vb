@@ -79,12 +79,40 @@ Friend Class Session
         Form.Invoke(act)
     End Sub
 
+    ''' <summary>Shows the tab that holds the button and clicks it, without waiting for a dialog it opens.</summary>
+    Public Sub Click(button As Button)
+        Form.BeginInvoke(New Action(Sub()
+                                        Dim page = button.Parent
+                                        While page IsNot Nothing AndAlso Not TypeOf page Is TabPage
+                                            page = page.Parent
+                                        End While
+                                        If page IsNot Nothing Then Form.TabControl1.SelectedTab = CType(page, TabPage)
+                                        button.PerformClick()
+                                    End Sub))
+    End Sub
+
+    ''' <summary>
+    ''' Waits until, after the first given number of stand-in lines, the program has identified the
+    ''' meter and read its configuration: the first check-data request follows the read.
+    ''' </summary>
+    Public Sub WaitForRead(Optional since As Integer = 0)
+        WaitFor(Function()
+                    Dim lines = MeterLines().Skip(since).ToList()
+                    Dim status = lines.FindIndex(Function(l) l.StartsWith("80"))
+                    Return status >= 0 AndAlso lines.Skip(status).Any(Function(l) l.StartsWith("73"))
+                End Function)
+    End Sub
+
+    Public Function Dialog() As Form
+        Return OnUi(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible))
+    End Function
+
     ''' <summary>
     ''' Waits for a modal dialog, types the input into its text box if one is given, presses the
     ''' button with the given text and returns the dialog's caption and message.
     ''' </summary>
     Public Function Answer(button As String, Optional input As String = Nothing) As String
-        Dim dialog = WaitFor(Function() OnUi(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)))
+        Dim dialog = WaitFor(AddressOf Me.Dialog)
         Return OnUi(Function()
                         Dim controls = AllControls(dialog)
                         Dim message = TryCast(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), String)

@@ -1,0 +1,88 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+Public Class SaveTests
+    <Theory>
+    <InlineData("11", "Rus", "Выдавать в символьном виде")>
+    <InlineData("31", "Eng", "Not to produce")>
+    Public Sub ChangedFieldsOfBothTabsAreSavedAndReadBack(type As String, language As String, mode As String)
+        Using s As New Session("--type " & type, language)
+            Dim f = s.Form
+            s.WaitForRead()
+            s.OnUi(Sub()
+                       f.cbSpeedOmni.Text = "9600"
+                       f.cbAdrrDUT.Text = "5"
+                       f.cbIntervalOmni.Text = "30"
+                       f.cbReshimOmni.Text = mode
+                       f.cbModbus.Checked = True
+                       f.cbUpitPodtyachkaKLine.Checked = False
+                       f.rbGallons.Checked = True
+                       f.cbNormImp.Text = "12.5"
+                       f.cbGidroUdar.Text = "-40"
+                       f.cbDifPeregryz.Text = "120"
+                       f.cbPodXX.Text = "25"
+                       f.cbKoeffObrNom.Text = "1.05"
+                   End Sub)
+            Dim since = s.MeterLines().Length
+            s.Click(f.btnSaveKonfig2)
+            s.Answer("OK", "1111")
+            s.WaitForRead(since)
+            Assert.Equal({"9600", "5", "30", mode, "12.500", "-40.000", "120", "25", "1.05"},
+                         s.OnUi(Function() {f.cbSpeedOmni.Text, f.cbAdrrDUT.Text, f.cbIntervalOmni.Text, f.cbReshimOmni.Text, f.cbNormImp.Text,
+                                            f.cbGidroUdar.Text, f.cbDifPeregryz.Text, f.cbPodXX.Text, f.cbKoeffObrNom.Text}))
+            Assert.Equal({True, False, True}, s.OnUi(Function() {f.cbModbus.Checked, f.cbUpitPodtyachkaKLine.Checked, f.rbGallons.Checked}))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CalibrationCellsTakeNumbersAndAreSaved()
+        Using s As New Session("--type 11")
+            Dim f = s.Form
+            s.WaitForRead()
+            Dim edit = Sub(grid As DataGridView, row As Integer, column As Integer, value As String)
+                           f.BeginInvoke(New Action(Sub() GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
+                               .Invoke(grid, {New DataGridViewCellMouseEventArgs(column, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})))
+                           s.Answer("OK", value)
+                       End Sub
+            edit(f.DataGridView1, 0, 1, "25")
+            edit(f.DataGridView2, 0, 2, "6.5")
+            edit(f.DataGridView1, 1, 2, "many")
+            Dim cells = Function() {CDec(f.DataGridView1.Rows(0).Cells(1).Value), CDec(f.DataGridView2.Rows(0).Cells(2).Value), CDec(f.DataGridView1.Rows(1).Cells(2).Value)}
+            Assert.Equal({25D, 6.5D, 5D}, s.OnUi(cells))
+            Dim since = s.MeterLines().Length
+            s.Click(f.btnSaveKonfig1)
+            s.Answer("OK", "1111")
+            s.WaitForRead(since)
+            Assert.Equal({25D, 6.5D, 5D}, s.OnUi(cells))
+            Assert.Equal(18D, s.OnUi(Function() CDec(f.DataGridView2.Rows(0).Cells(1).Value)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavingStopsAtABadThresholdACancelledOrWrongCodeAndARefusedPassword()
+        Using s As New Session("--type 11")
+            Dim f = s.Form
+            s.WaitForRead()
+            s.OnUi(Sub() f.cbGidroUdar.Text = "-20")
+            s.Click(f.btnSaveKonfig1)
+            Assert.Contains("Ошибка значения порога гидроудара!", s.Answer("OK"))
+            s.OnUi(Sub() f.cbGidroUdar.Text = "-30")
+            s.Click(f.btnSaveKonfig1)
+            s.Answer("Cancel")
+            For Each code In {"many", "10000"}
+                s.Click(f.btnSaveKonfig1)
+                s.Answer("OK", code)
+                Assert.Contains("Пароль не верен!", s.Answer("OK"))
+            Next
+            Threading.Thread.Sleep(1000)
+            Assert.Null(s.Dialog())
+            Assert.DoesNotContain(s.MeterLines(), Function(l) l.StartsWith("81"))
+            s.Click(f.btnSaveKonfig1)
+            s.Answer("OK", "2222")
+            Assert.Contains("Пароль не верен!", s.Answer("OK"))
+            Assert.Contains(s.MeterLines(), Function(l) l.StartsWith("81"))
+            Assert.DoesNotContain(s.MeterLines(), Function(l) l.StartsWith("94"))
+        End Using
+    End Sub
+End Class
