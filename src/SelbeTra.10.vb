@@ -294,6 +294,13 @@ Partial Public Class SelbeTra
     End Sub
 
     ''' <summary>
+    ''' The window's title, which SelbeTra_Shown sets to the program's name and version.
+    ''' </summary>
+    Private Sub ОПрограммеToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ОПрограммеToolStripMenuItem.Click
+        MessageBox.Show(Text)
+    End Sub
+
+    ''' <summary>
     ''' This only relabels controls. No stored or displayed value is converted between litres and
     ''' gallons here. If neither language item is checked, nothing changes. If both are checked, the
     ''' English block runs last and its texts stay.

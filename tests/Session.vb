@@ -20,12 +20,12 @@ Friend Class Session
     Private ReadOnly ui As Thread
     Private ReadOnly processes As New List(Of Process)
 
-    Public Sub New(Optional meter As String = Nothing, Optional language As String = "Rus")
+    Public Sub New(Optional meter As String = Nothing, Optional language As String = "Rus", Optional link As String = "COM1")
         Directory.CreateDirectory(Folder)
         Environment.CurrentDirectory = Folder
         If meter IsNot Nothing Then
-            Run("socat", "pty,raw,echo=0,link=COM1 pty,raw,echo=0,link=meter")
-            WaitFor(Function() File.Exists("COM1") AndAlso File.Exists("meter"))
+            Run("socat", "pty,raw,echo=0,link=" & link & " pty,raw,echo=0,link=meter")
+            WaitFor(Function() File.Exists(link) AndAlso File.Exists("meter"))
             Dim stub = Run("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Meter.exe") & " meter " & meter)
             AddHandler stub.OutputDataReceived, Sub(sender, e)
                                                     SyncLock MeterLog

@@ -12,4 +12,32 @@ Public Class StartTests
             Assert.False(s.OnUi(Function() s.Form.Timer1.Enabled))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheTitle()
+        Using s As New Session()
+            s.Answer("OK")
+            s.Form.BeginInvoke(New Action(Sub() s.Form.ОПрограммеToolStripMenuItem.PerformClick()))
+            Assert.EndsWith(" v1.13", s.Answer("OK"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheLanguageChosenRelabelsTheWindowAndOpensTheNextStart()
+        Dim tabs = Function(s As Session) s.OnUi(Function() s.Form.TabControl1.TabPages.Cast(Of TabPage)().Select(Function(p) p.Text).ToArray())
+        Using s As New Session()
+            s.Answer("OK")
+            s.OnUi(Sub() s.Form.tsmiEn.PerformClick())
+            Assert.Equal({"Configuration", "Settings", "Variables", "Values", "Update/Recovery"}, tabs(s))
+        End Using
+        My.Settings.Reload()
+        Using s As New Session(language:=Nothing)
+            Assert.Contains("Port open Error: COM1!", s.Answer("OK"))
+            Assert.Equal({"Configuration", "Settings", "Variables", "Values", "Update/Recovery"}, tabs(s))
+            s.OnUi(Sub() s.Form.tsmiRu.PerformClick())
+            Assert.Equal({"Конфигурация", "Настройки", "Переменные", "Значения", "Обновление/Восстановление"}, tabs(s))
+        End Using
+        My.Settings.Reload()
+        Assert.Equal("Rus", My.Settings.Language)
+    End Sub
 End Class
