@@ -41,8 +41,8 @@ Public Class SaveTests
             Dim f = s.Form
             s.WaitForRead()
             Dim edit = Sub(grid As DataGridView, row As Integer, column As Integer, value As String)
-                           f.BeginInvoke(New Action(Sub() GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                               .Invoke(grid, {New DataGridViewCellMouseEventArgs(column, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})))
+                           s.Begin(Sub() GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
+                               .Invoke(grid, {New DataGridViewCellMouseEventArgs(column, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))}))
                            s.Answer("OK", value)
                        End Sub
             edit(f.DataGridView1, 0, 1, "25")

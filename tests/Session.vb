@@ -79,16 +79,25 @@ Friend Class Session
         Form.Invoke(act)
     End Sub
 
-    ''' <summary>Shows the tab that holds the button and clicks it, without waiting for a dialog it opens.</summary>
+    ''' <summary>
+    ''' Once the window takes input again after any dialog, runs the action on the UI thread without
+    ''' waiting for a dialog that it opens.
+    ''' </summary>
+    Public Sub Begin(act As Action)
+        WaitFor(Function() OnUi(Function() Form.Enabled) AndAlso Dialog() Is Nothing)
+        Form.BeginInvoke(act)
+    End Sub
+
+    ''' <summary>Shows the tab that holds the button and clicks it, as Begin does.</summary>
     Public Sub Click(button As Button)
-        Form.BeginInvoke(New Action(Sub()
-                                        Dim page = button.Parent
-                                        While page IsNot Nothing AndAlso Not TypeOf page Is TabPage
-                                            page = page.Parent
-                                        End While
-                                        If page IsNot Nothing Then Form.TabControl1.SelectedTab = CType(page, TabPage)
-                                        button.PerformClick()
-                                    End Sub))
+        Begin(Sub()
+                  Dim page = button.Parent
+                  While page IsNot Nothing AndAlso Not TypeOf page Is TabPage
+                      page = page.Parent
+                  End While
+                  If page IsNot Nothing Then Form.TabControl1.SelectedTab = CType(page, TabPage)
+                  button.PerformClick()
+              End Sub)
     End Sub
 
     ''' <summary>
@@ -108,7 +117,7 @@ Friend Class Session
     End Function
 
     ''' <summary>
-    ''' Waits for a modal dialog, types the input into its text box if one is given, presses the
+    ''' Waits for a modal dialog, types the input into its text or file name box if one is given, presses the
     ''' button with the given text and returns the dialog's caption and message.
     ''' </summary>
     Public Function Answer(button As String, Optional input As String = Nothing) As String
@@ -117,7 +126,7 @@ Friend Class Session
                         Dim controls = AllControls(dialog)
                         Dim message = TryCast(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), String)
                         Dim text = dialog.Text & ": " & message & String.Join(" ", controls.OfType(Of Label)().Select(Function(l) l.Text))
-                        If input IsNot Nothing Then controls.OfType(Of TextBox)().First().Text = input
+                        If input IsNot Nothing Then controls.First(Function(c) TypeOf c Is TextBox OrElse c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = input
                         controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
                         Return text
                     End Function)

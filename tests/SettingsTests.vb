@@ -73,7 +73,7 @@ Public Class SettingsTests
             Dim f = s.Form
             Assert.Contains("Ошибка открытия порта: COM1!", s.Answer("OK"))
             Dim choose = Sub(answer As String, name As String)
-                             f.BeginInvoke(New Action(Sub() f.tsmiCOMPort.PerformClick()))
+                             s.Begin(Sub() f.tsmiCOMPort.PerformClick())
                              s.Answer(answer, name)
                          End Sub
             choose("Cancel", Nothing)

@@ -17,7 +17,7 @@ Public Class StartTests
     Public Sub AboutShowsTheTitle()
         Using s As New Session()
             s.Answer("OK")
-            s.Form.BeginInvoke(New Action(Sub() s.Form.ОПрограммеToolStripMenuItem.PerformClick()))
+            s.Begin(Sub() s.Form.ОПрограммеToolStripMenuItem.PerformClick())
             Assert.EndsWith(" v1.13", s.Answer("OK"))
         End Using
     End Sub

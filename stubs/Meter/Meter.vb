@@ -2,7 +2,8 @@
 ' the serial port named on its command line and answers the configurator's requests from its own
 ' memory and state: identification, EEPROM and flash reads and writes behind the OnLine password,
 ' coefficients, configuration reload and erase, reset, and live values and counters from a
-' simulated engine. It prints one line per request it handles.
+' simulated engine, and the loader that a reset starts, which takes a firmware update. It prints
+' one line per request it handles.
 '
 ' Usage: Meter.exe port [--type 11] [--supply 120] [--return 100] [--intervention]
 '   --type          device type, hex; 30-39 and 40-49 keep their configuration in flash
@@ -14,7 +15,7 @@ Imports System.IO.Ports
 Module Meter
     Const ProductionNumber As UInteger = 4660
     Const SerialNumber As UInteger = 123456
-    Const HardwareVersion As Byte = 11, FirmwareVersion As Byte = 21, ProtocolVersion As Byte = 11
+    Const HardwareVersion As Byte = 11, FirmwareVersion As Byte = 21, ProtocolVersion As Byte = 11, LoaderVersion As Byte = 30
     Const SupplyTemperature As Single = 45.5F, ReturnTemperature As Single = 38.5F
 
     Dim port As SerialPort
@@ -23,7 +24,8 @@ Module Meter
     Dim intervention As Boolean
     Dim eeprom(1023) As Byte
     Dim flash(&HFFFF) As Byte
-    Dim online As Boolean
+    Dim online, afterReset As Boolean
+    Dim firmware As New List(Of Byte)
 
     ' The engine's counters, per mode: idle, nominal, overload, cheat, negative.
     Dim clock As Stopwatch = Stopwatch.StartNew()
@@ -44,7 +46,10 @@ Module Meter
         port.Open()
         Console.WriteLine("meter {0:X2} on {1}", deviceType, args(0))
         Do
-            If port.ReadByte() <> &H54 Then Continue Do
+            Dim first = port.ReadByte()
+            If afterReset And first = 90 Then first = Loader()
+            afterReset = False
+            If first <> &H54 Then Continue Do
             Dim length = port.ReadByte()
             Dim frame(length + 2) As Byte
             frame(0) = &H54
@@ -150,6 +155,7 @@ Module Meter
                 FactoryDefaults()
             Case &HFF
                 online = False
+                afterReset = True
             Case &H73
                 Dim impulses = If(FlashFamily(), 32768, 10000)
                 Dim status = If(intervention, 1, 0) Or &H100 << Mode()
@@ -166,6 +172,41 @@ Module Meter
                 Reply(command, data)
         End Select
     End Sub
+
+    ''' <summary>
+    ''' The loader, started by a byte 90 after a reset. It answers each 90 with five bytes: 90, its
+    ''' device type, hardware and loader versions, and &amp;HA5 (loader 3.0). &amp;H36 (.cod) or &amp;H37
+    ''' (.cdc) erases its program area, answered "6c:"; then each block, a length byte N and N + 4
+    ''' more bytes, is kept and answered with its own bytes and ":", until the block of length 0
+    ''' ends the update. Any other byte before the erase leaves the loader and goes to the meter.
+    ''' </summary>
+    Function Loader() As Integer
+        Dim command = 90
+        While command = 90
+            Console.WriteLine("loader {0:X2} {1} {2}", deviceType, HardwareVersion, LoaderVersion)
+            port.Write(New Byte() {90, deviceType, HardwareVersion, LoaderVersion, &HA5}, 0, 5)
+            command = port.ReadByte()
+        End While
+        If command <> &H36 And command <> &H37 Then Return command
+        Console.WriteLine("loader erase {0:X2}", command)
+        firmware.Clear()
+        port.Write("6c:")
+        Dim blocks = 0, length As Integer
+        Do
+            length = port.ReadByte()
+            Dim block(length + 4) As Byte
+            block(0) = CByte(length)
+            For i = 1 To block.Length - 1
+                block(i) = CByte(port.ReadByte())
+            Next
+            firmware.AddRange(block)
+            blocks += 1
+            Console.WriteLine("loader block {0}", length)
+            port.Write(block.Concat(New Byte() {58}).ToArray(), 0, block.Length + 1)
+        Loop Until length = 0
+        Console.WriteLine("loader done: {0} blocks, {1} bytes", blocks, firmware.Count)
+        Return -1
+    End Function
 
     Function Hundredths(counters As Double()) As Double()
         Return counters.Select(Function(v) v * 100).ToArray()
