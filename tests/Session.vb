@@ -16,7 +16,7 @@ Friend Class Session
 
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Public ReadOnly Form As SelbeTra
-    Public ReadOnly MeterLog As New List(Of String)
+    Private ReadOnly meterLog As New List(Of String)
     Private ReadOnly ui As Thread
     Private ReadOnly processes As New List(Of Process)
 
@@ -28,8 +28,8 @@ Friend Class Session
             WaitFor(Function() File.Exists(link) AndAlso File.Exists("meter"))
             Dim stub = Run("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Meter.exe") & " meter " & meter)
             AddHandler stub.OutputDataReceived, Sub(sender, e)
-                                                    SyncLock MeterLog
-                                                        MeterLog.Add(e.Data)
+                                                    SyncLock meterLog
+                                                        meterLog.Add(e.Data)
                                                     End SyncLock
                                                 End Sub
             stub.BeginOutputReadLine()
@@ -50,8 +50,8 @@ Friend Class Session
 
     ''' <summary>The lines the stand-in printed so far, one per request it handled.</summary>
     Public Function MeterLines() As String()
-        SyncLock MeterLog
-            Return MeterLog.ToArray()
+        SyncLock meterLog
+            Return meterLog.ToArray()
         End SyncLock
     End Function
 
@@ -117,8 +117,8 @@ Friend Class Session
     End Function
 
     ''' <summary>
-    ''' Waits for a modal dialog, types the input into its text or file name box if one is given, presses the
-    ''' button with the given text and returns the dialog's caption and message.
+    ''' Waits for a modal dialog, types the input into its text or file name box if one is given,
+    ''' presses the button with the given text and returns the dialog's caption and message.
     ''' </summary>
     Public Function Answer(button As String, Optional input As String = Nothing) As String
         Dim dialog = WaitFor(AddressOf Me.Dialog)
@@ -126,7 +126,10 @@ Friend Class Session
                         Dim controls = AllControls(dialog)
                         Dim message = TryCast(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), String)
                         Dim text = dialog.Text & ": " & message & String.Join(" ", controls.OfType(Of Label)().Select(Function(l) l.Text))
-                        If input IsNot Nothing Then controls.First(Function(c) TypeOf c Is TextBox OrElse c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = input
+                        If input IsNot Nothing Then
+                            controls.First(Function(c) TypeOf c Is TextBox OrElse
+                                               c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = input
+                        End If
                         controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
                         Return text
                     End Function)
@@ -141,7 +144,7 @@ Friend Class Session
         Return found
     End Function
 
-    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+    Public Sub Dispose() Implements IDisposable.Dispose
         If ui.IsAlive Then OnUi(Sub() Form.Close())
         ui.Join(10000)
         For Each p In Enumerable.Reverse(processes)
