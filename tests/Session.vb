@@ -118,21 +118,24 @@ Friend Class Session
 
     ''' <summary>
     ''' Waits for a modal dialog, types the input into its text or file name box if one is given,
-    ''' presses the button with the given text and returns the dialog's caption and message.
+    ''' presses the button with the given text and returns the dialog's caption and message once the
+    ''' dialog has gone, that is, once the code that opened it has gone on.
     ''' </summary>
     Public Function Answer(button As String, Optional input As String = Nothing) As String
         Dim dialog = WaitFor(AddressOf Me.Dialog)
-        Return OnUi(Function()
-                        Dim controls = AllControls(dialog)
-                        Dim message = TryCast(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), String)
-                        Dim text = dialog.Text & ": " & message & String.Join(" ", controls.OfType(Of Label)().Select(Function(l) l.Text))
-                        If input IsNot Nothing Then
-                            controls.First(Function(c) TypeOf c Is TextBox OrElse
-                                               c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = input
-                        End If
-                        controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
-                        Return text
-                    End Function)
+        Dim shown = OnUi(Function()
+                             Dim controls = AllControls(dialog)
+                             Dim message = TryCast(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog), String)
+                             Dim text = dialog.Text & ": " & message & String.Join(" ", controls.OfType(Of Label)().Select(Function(l) l.Text))
+                             If input IsNot Nothing Then
+                                 controls.First(Function(c) TypeOf c Is TextBox OrElse
+                                                    c.GetType() Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = input
+                             End If
+                             controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+                             Return text
+                         End Function)
+        WaitFor(Function() Not OnUi(Function() dialog.Visible))
+        Return shown
     End Function
 
     Private Shared Function AllControls(parent As Control) As List(Of Control)
