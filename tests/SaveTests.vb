@@ -24,10 +24,7 @@ Public Class SaveTests
                        f.cbPodXX.Text = "25"
                        f.cbKoeffObrNom.Text = "1.05"
                    End Sub)
-            Dim since = s.MeterLines().Length
-            s.Click(f.btnSaveKonfig2)
-            s.Answer("OK", "1111")
-            s.WaitForRead(since)
+            s.Save(f.btnSaveKonfig2)
             Assert.Equal({"9600", "5", "30", mode, "12.500", "-40.000", "120", "25", "1.05"},
                          s.OnUi(Function() {f.cbSpeedOmni.Text, f.cbAdrrDUT.Text, f.cbIntervalOmni.Text, f.cbReshimOmni.Text, f.cbNormImp.Text,
                                             f.cbGidroUdar.Text, f.cbDifPeregryz.Text, f.cbPodXX.Text, f.cbKoeffObrNom.Text}))
@@ -50,10 +47,7 @@ Public Class SaveTests
             edit(f.DataGridView1, 1, 2, "many")
             Dim cells = Function() {CDec(f.DataGridView1.Rows(0).Cells(1).Value), CDec(f.DataGridView2.Rows(0).Cells(2).Value), CDec(f.DataGridView1.Rows(1).Cells(2).Value)}
             Assert.Equal({25D, 6.5D, 5D}, s.OnUi(cells))
-            Dim since = s.MeterLines().Length
-            s.Click(f.btnSaveKonfig1)
-            s.Answer("OK", "1111")
-            s.WaitForRead(since)
+            s.Save(f.btnSaveKonfig1)
             Assert.Equal({25D, 6.5D, 5D}, s.OnUi(cells))
             Assert.Equal(18D, s.OnUi(Function() CDec(f.DataGridView2.Rows(0).Cells(1).Value)))
         End Using

@@ -100,6 +100,14 @@ Friend Class Session
               End Sub)
     End Sub
 
+    ''' <summary>Saves the configuration with that button and the access code 1111, and waits for the re-read.</summary>
+    Public Sub Save(button As Button)
+        Dim since = MeterLines().Length
+        Click(button)
+        Answer("OK", "1111")
+        WaitForRead(since)
+    End Sub
+
     ''' <summary>
     ''' Waits until, after the first given number of stand-in lines, the program has identified the
     ''' meter and read its configuration: the first check-data request follows the read.

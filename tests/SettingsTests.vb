@@ -52,13 +52,10 @@ Public Class SettingsTests
             Dim f = s.Form
             s.WaitForRead()
             s.OnUi(Sub() f.cbSpeedOmni.Text = "9600")
-            Dim since = s.MeterLines().Length
-            s.Click(f.btnSaveKonfig1)
-            s.Answer("OK", "1111")
-            s.WaitForRead(since)
+            s.Save(f.btnSaveKonfig1)
             s.Click(f.btnProdactionKonfig)
             Assert.Contains("Возврат к заводским настройкам", s.Answer("No"))
-            since = s.MeterLines().Length
+            Dim since = s.MeterLines().Length
             s.Click(f.btnProdactionKonfig)
             s.Answer("Yes")
             s.WaitForRead(since)
