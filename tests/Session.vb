@@ -71,12 +71,18 @@ Friend Class Session
         Return If(Decimal.TryParse(text.Substring(text.LastIndexOf(": ") + 2), value), value, -1D)
     End Function
 
+    ''' <summary>Runs the function on the UI thread and returns its value; fails after 30 s.</summary>
     Public Function OnUi(Of T)(read As Func(Of T)) As T
-        Return CType(Form.Invoke(read), T)
+        Dim result = Form.BeginInvoke(read)
+        If Not result.AsyncWaitHandle.WaitOne(30000) Then Throw New TimeoutException("The window did not answer in 30 s")
+        Return CType(Form.EndInvoke(result), T)
     End Function
 
     Public Sub OnUi(act As Action)
-        Form.Invoke(act)
+        OnUi(Function()
+                 act()
+                 Return True
+             End Function)
     End Sub
 
     ''' <summary>
@@ -155,14 +161,28 @@ Friend Class Session
         Return found
     End Function
 
+    ''' <summary>
+    ''' Closes the dialogs left open, the last one first, and the window, stops the stand-ins and
+    ''' deletes the folder; fails if the window is still open after 10 s.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If ui.IsAlive Then OnUi(Sub() Form.Close())
-        ui.Join(10000)
+        Dim deadline = DateTime.Now.AddSeconds(10)
+        Do While ui.IsAlive AndAlso DateTime.Now < deadline
+            Dim last = Application.OpenForms.Cast(Of Form)().LastOrDefault()
+            Try
+                last?.BeginInvoke(New Action(AddressOf last.Close))
+            Catch ex As InvalidOperationException
+                ' It closed meanwhile.
+            End Try
+            ui.Join(1000)
+        Loop
+        Dim closed = Not ui.IsAlive
         For Each p In Enumerable.Reverse(processes)
             p.Kill()
             p.WaitForExit()
         Next
         Environment.CurrentDirectory = Path.GetTempPath()
         Directory.Delete(Folder, True)
+        If Not closed Then Throw New TimeoutException("The window did not close in 10 s")
     End Sub
 End Class
