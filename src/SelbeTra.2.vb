@@ -87,6 +87,10 @@ Partial Public Class SelbeTra
         DataGridView2.Columns(0).ReadOnly = True
         DataGridView2.Columns(1).ReadOnly = True
         DataGridView2.Columns(2).ReadOnly = True
+        ' Mono rebuilds a bound grid's columns when the grid's window is created, which drops the
+        ' column settings above; the grids' own ReadOnly stays, so cells are never edited in place.
+        DataGridView1.ReadOnly = True
+        DataGridView2.ReadOnly = True
 
         lbVmeshInterfase.Visible = False
         btnResetCounters.Visible = False

@@ -37,9 +37,16 @@ Public Class SaveTests
         Using s As New Session("--type 11")
             Dim f = s.Form
             s.WaitForRead()
+            s.OnUi(Sub() f.TabControl1.SelectedTab = f.TabPage1)
+            ' A double click at the cell, as Mono delivers it to the grid.
             Dim edit = Sub(grid As DataGridView, row As Integer, column As Integer, value As String)
-                           s.Begin(Sub() GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                               .Invoke(grid, {New DataGridViewCellMouseEventArgs(column, row, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))}))
+                           s.Begin(Sub()
+                                       Dim cell = grid.GetCellDisplayRectangle(column, row, False)
+                                       For Each press In {("OnMouseDown", 1), ("OnMouseUp", 1), ("OnMouseDown", 2), ("OnMouseDoubleClick", 2), ("OnMouseUp", 2)}
+                                           GetType(DataGridView).GetMethod(press.Item1, BindingFlags.NonPublic Or BindingFlags.Instance) _
+                                               .Invoke(grid, {New MouseEventArgs(MouseButtons.Left, press.Item2, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)})
+                                       Next
+                                   End Sub)
                            s.Answer("OK", value)
                        End Sub
             edit(f.DataGridView1, 0, 1, "25")
