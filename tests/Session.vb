@@ -19,8 +19,10 @@ Friend Class Session
     Private ReadOnly meterLog As New List(Of String)
     Private ReadOnly ui As Thread
     Private ReadOnly processes As New List(Of Process)
+    Private Shared failure As TimeoutException
 
     Public Sub New(Optional meter As String = Nothing, Optional language As String = "Rus", Optional link As String = "COM1")
+        failure = Nothing
         Directory.CreateDirectory(Folder)
         Environment.CurrentDirectory = Folder
         If meter IsNot Nothing Then
@@ -38,6 +40,7 @@ Friend Class Session
         My.Settings.ComPortKLine = "COM1"
         ui = New Thread(Sub() Call New My.MyApplication().Run(New String() {}))
         ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
         ui.Start()
         Form = WaitFor(Function() Application.OpenForms.OfType(Of SelbeTra)().FirstOrDefault())
     End Sub
@@ -55,12 +58,18 @@ Friend Class Session
         End SyncLock
     End Function
 
+    ''' <summary>A wait that ran out of time; it holds the session's earlier one, which a later one would hide.</summary>
+    Private Shared Function Failed(message As String) As TimeoutException
+        failure = New TimeoutException(message, failure)
+        Return failure
+    End Function
+
     Public Shared Function WaitFor(Of T)(condition As Func(Of T), Optional seconds As Integer = 30) As T
         Dim deadline = DateTime.Now.AddSeconds(seconds)
         Do
             Dim value = condition()
             If Not EqualityComparer(Of T).Default.Equals(value, Nothing) Then Return value
-            If DateTime.Now > deadline Then Throw New TimeoutException("Condition not met in " & seconds & " s")
+            If DateTime.Now > deadline Then Throw Failed("Condition not met in " & seconds & " s")
             Thread.Sleep(50)
         Loop
     End Function
@@ -74,7 +83,7 @@ Friend Class Session
     ''' <summary>Runs the function on the UI thread and returns its value; fails after 30 s.</summary>
     Public Function OnUi(Of T)(read As Func(Of T)) As T
         Dim result = Form.BeginInvoke(read)
-        If Not result.AsyncWaitHandle.WaitOne(30000) Then Throw New TimeoutException("The window did not answer in 30 s")
+        If Not result.AsyncWaitHandle.WaitOne(30000) Then Throw Failed("The window did not answer in 30 s")
         Return CType(Form.EndInvoke(result), T)
     End Function
 
@@ -162,17 +171,17 @@ Friend Class Session
     End Function
 
     ''' <summary>
-    ''' Closes the dialogs left open, the last one first, and the window, stops the stand-ins and
-    ''' deletes the folder; fails if the window is still open after 10 s.
+    ''' Closes the window and the dialogs left open, again while the code that one of them held
+    ''' opens another, stops the stand-ins and deletes the folder; fails if the window is still
+    ''' open after 10 s.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Dim deadline = DateTime.Now.AddSeconds(10)
         Do While ui.IsAlive AndAlso DateTime.Now < deadline
-            Dim last = Application.OpenForms.Cast(Of Form)().LastOrDefault()
             Try
-                last?.BeginInvoke(New Action(AddressOf last.Close))
+                Application.OpenForms.Cast(Of Form)().LastOrDefault()?.BeginInvoke(New Action(AddressOf Application.Exit))
             Catch ex As InvalidOperationException
-                ' It closed meanwhile.
+                ' A form closed meanwhile.
             End Try
             ui.Join(1000)
         Loop
@@ -183,6 +192,6 @@ Friend Class Session
         Next
         Environment.CurrentDirectory = Path.GetTempPath()
         Directory.Delete(Folder, True)
-        If Not closed Then Throw New TimeoutException("The window did not close in 10 s")
+        If Not closed Then Throw Failed("The window did not close in 10 s")
     End Sub
 End Class
