@@ -506,6 +506,9 @@ Partial Public Class SelbeTra
             Timer2.Enabled = True
 
         Catch ex As Exception
+            ' The port is closed now, so the timers stop as at a start whose port does not open.
+            Timer1.Enabled = False
+            Timer2.Enabled = False
 
             If tsmiRu.Checked = True Then
                 MessageBox.Show("Ошибка открытия порта: " + SerialPort1.PortName + "! Выберите в настройках действующий COM порт!", "Ошибка!", MessageBoxButtons.OK, MessageBoxIcon.Error)

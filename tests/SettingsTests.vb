@@ -83,6 +83,12 @@ Public Class SettingsTests
             Assert.Equal("Модель: Delta PN 100", s.OnUi(Function() f.lbModel.Text))
             My.Settings.Reload()
             Assert.Equal("other", My.Settings.ComPortKLine)
+            ' While connected, a name that does not open stops the exchange; the working one starts it again.
+            choose("OK", "nowhere")
+            Assert.Contains("Ошибка открытия порта: nowhere!", s.Answer("OK"))
+            Dim since = s.MeterLines().Length
+            choose("OK", "other")
+            s.WaitForRead(since)
         End Using
     End Sub
 End Class
