@@ -20,6 +20,8 @@ Friend Class Session
     Private ReadOnly ui As Thread
     Private ReadOnly processes As New List(Of Process)
     Private Shared failure As TimeoutException
+    ''' <summary>Windows that an earlier session failed to close.</summary>
+    Private ReadOnly earlier As Form() = Application.OpenForms.OfType(Of SelbeTra)().ToArray()
 
     Public Sub New(Optional meter As String = Nothing, Optional language As String = "Rus", Optional link As String = "COM1")
         failure = Nothing
@@ -42,7 +44,7 @@ Friend Class Session
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
-        Form = WaitFor(Function() Application.OpenForms.OfType(Of SelbeTra)().FirstOrDefault())
+        Form = WaitFor(Function() Application.OpenForms.OfType(Of SelbeTra)().Except(earlier).FirstOrDefault())
     End Sub
 
     Private Function Run(program As String, arguments As String) As Process
@@ -135,8 +137,13 @@ Friend Class Session
                 End Function)
     End Sub
 
+    ''' <summary>On the UI thread, the forms that it opened.</summary>
+    Private Shared Function OpenForms() As IEnumerable(Of Form)
+        Return Application.OpenForms.Cast(Of Form)().Where(Function(f) Not f.InvokeRequired).ToList()
+    End Function
+
     Public Function Dialog() As Form
-        Return OnUi(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible))
+        Return OnUi(Function() OpenForms().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible))
     End Function
 
     ''' <summary>
@@ -171,21 +178,22 @@ Friend Class Session
     End Function
 
     ''' <summary>
-    ''' Closes the window and the dialogs left open, again while the code that one of them held
-    ''' opens another, stops the stand-ins and deletes the folder; fails if the window is still
-    ''' open after 10 s.
+    ''' Closes the dialogs left open, the last one first, and the window, stops the stand-ins and
+    ''' deletes the folder; fails if the window is still open after 10 s. The UI thread, in the
+    ''' background, may stay: under Mono a loop that is not the process's first one can miss its
+    ''' window's closing.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Dim deadline = DateTime.Now.AddSeconds(10)
-        Do While ui.IsAlive AndAlso DateTime.Now < deadline
+        Do Until Form.IsDisposed OrElse DateTime.Now > deadline
             Try
-                Application.OpenForms.Cast(Of Form)().LastOrDefault()?.BeginInvoke(New Action(AddressOf Application.Exit))
+                Form.BeginInvoke(New Action(Sub() Call If(OpenForms().LastOrDefault(Function(f) f.Modal AndAlso f.Visible), Form).Close()))
             Catch ex As InvalidOperationException
-                ' A form closed meanwhile.
+                ' The window has just gone.
             End Try
-            ui.Join(1000)
+            Thread.Sleep(500)
         Loop
-        Dim closed = Not ui.IsAlive
+        Dim closed = Form.IsDisposed
         For Each p In Enumerable.Reverse(processes)
             p.Kill()
             p.WaitForExit()
