@@ -23,7 +23,11 @@ Friend Class Session
     ''' <summary>Windows that an earlier session failed to close.</summary>
     Private ReadOnly earlier As Form() = Application.OpenForms.OfType(Of SelbeTra)().ToArray()
 
-    Public Sub New(Optional meter As String = Nothing, Optional language As String = "Rus", Optional link As String = "COM1")
+    ''' <summary>
+    ''' Starts the program from no saved settings, or from those of the session before with
+    ''' keepSettings, and with the language assigned if one is given.
+    ''' </summary>
+    Public Sub New(Optional meter As String = Nothing, Optional language As String = Nothing, Optional link As String = "COM1", Optional keepSettings As Boolean = False)
         failure = Nothing
         Directory.CreateDirectory(Folder)
         Environment.CurrentDirectory = Folder
@@ -38,8 +42,15 @@ Friend Class Session
                                                 End Sub
             stub.BeginOutputReadLine()
         End If
+        If Not keepSettings Then
+            ' Reading a setting makes Mono's settings provider set the path of its file, which it keeps to itself.
+            Dim read = My.Settings.Language
+            Dim saved = CStr(GetType(System.Configuration.LocalFileSettingsProvider).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider") _
+                .GetProperty("UserLocalFullPath", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing))
+            If File.Exists(saved) Then File.Delete(saved)
+        End If
+        My.Settings.Reload()
         If language IsNot Nothing Then My.Settings.Language = language
-        My.Settings.ComPortKLine = "COM1"
         ui = New Thread(Sub() Call New My.MyApplication().Run(New String() {}))
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True

@@ -82,7 +82,7 @@ Public Class SettingsTests
             s.WaitForRead()
             Assert.Equal("Модель: Delta PN 100", s.OnUi(Function() f.lbModel.Text))
             My.Settings.Reload()
-            Assert.Equal("other", My.Settings.ComPortKLine)
+            Assert.Equal({"other", "Rus"}, {My.Settings.ComPortKLine, My.Settings.Language})
             ' While connected, a name that does not open stops the exchange; the working one starts it again.
             choose("OK", "nowhere")
             Assert.Contains("Ошибка открытия порта: nowhere!", s.Answer("OK"))

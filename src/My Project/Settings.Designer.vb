@@ -4,6 +4,17 @@ Namespace My
 
         Public Shared ReadOnly Property [Default] As MySettings = CType(Synchronized(New MySettings()), MySettings)
 
+        ''' <summary>
+        ''' Mono's settings provider writes a setting that still holds its default value, read but
+        ''' never assigned, as empty; such a value is assigned to itself first, so it is written.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each value As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                If value.UsingDefaultValue Then value.PropertyValue = value.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSetting(), Global.System.Configuration.DefaultSettingValue("Rus")>
         Public Property Language As String
             Get
