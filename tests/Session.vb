@@ -17,7 +17,6 @@ Friend Class Session
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Public ReadOnly Form As SelbeTra
     Private ReadOnly meterLog As New List(Of String)
-    Private ReadOnly ui As Thread
     Private ReadOnly processes As New List(Of Process)
     Private Shared failure As TimeoutException
     ''' <summary>Windows that an earlier session failed to close.</summary>
@@ -51,7 +50,7 @@ Friend Class Session
         End If
         My.Settings.Reload()
         If language IsNot Nothing Then My.Settings.Language = language
-        ui = New Thread(Sub() Call New My.MyApplication().Run(New String() {}))
+        Dim ui = New Thread(Sub() Call New My.MyApplication().Run(New String() {}))
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
