@@ -88,7 +88,8 @@ Partial Public Class SelbeTra
         DataGridView2.Columns(1).ReadOnly = True
         DataGridView2.Columns(2).ReadOnly = True
         ' Mono rebuilds a bound grid's columns when the grid's window is created, which drops the
-        ' column settings above; the grids' own ReadOnly stays, so cells are never edited in place.
+        ' column settings above; the grids' own ReadOnly stays, so cells are never edited in place,
+        ' and Grid_ColumnAdded makes each rebuilt column not sortable again.
         DataGridView1.ReadOnly = True
         DataGridView2.ReadOnly = True
 
@@ -219,6 +220,10 @@ Partial Public Class SelbeTra
             If tsmiEn.Checked = True Then MessageBox.Show("Port open Error: " + SerialPort1.PortName + "! Select from Settings operating COM Port!", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
+    End Sub
+
+    Private Sub Grid_ColumnAdded(sender As Object, e As DataGridViewColumnEventArgs) Handles DataGridView1.ColumnAdded, DataGridView2.ColumnAdded
+        e.Column.SortMode = DataGridViewColumnSortMode.NotSortable
     End Sub
 
 End Class

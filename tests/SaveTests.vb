@@ -38,17 +38,25 @@ Public Class SaveTests
             Dim f = s.Form
             s.WaitForRead()
             s.OnUi(Sub() f.TabControl1.SelectedTab = f.TabPage1)
-            ' A double click at the cell, as Mono delivers it to the grid.
+            ' Presses at the cell, or at the column's header for row -1, as Mono delivers them to the grid.
+            Dim mouse = Sub(grid As DataGridView, row As Integer, column As Integer, presses As (String, Integer)())
+                            Dim cell = grid.GetCellDisplayRectangle(column, row, False)
+                            For Each press In presses
+                                GetType(DataGridView).GetMethod(press.Item1, BindingFlags.NonPublic Or BindingFlags.Instance) _
+                                    .Invoke(grid, {New MouseEventArgs(MouseButtons.Left, press.Item2, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)})
+                            Next
+                        End Sub
             Dim edit = Sub(grid As DataGridView, row As Integer, column As Integer, value As String)
-                           s.Begin(Sub()
-                                       Dim cell = grid.GetCellDisplayRectangle(column, row, False)
-                                       For Each press In {("OnMouseDown", 1), ("OnMouseUp", 1), ("OnMouseDown", 2), ("OnMouseDoubleClick", 2), ("OnMouseUp", 2)}
-                                           GetType(DataGridView).GetMethod(press.Item1, BindingFlags.NonPublic Or BindingFlags.Instance) _
-                                               .Invoke(grid, {New MouseEventArgs(MouseButtons.Left, press.Item2, cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2, 0)})
-                                       Next
-                                   End Sub)
+                           s.Begin(Sub() mouse(grid, row, column, {("OnMouseDown", 1), ("OnMouseUp", 1), ("OnMouseDown", 2), ("OnMouseDoubleClick", 2), ("OnMouseUp", 2)}))
                            s.Answer("OK", value)
                        End Sub
+            ' Header clicks on № (twice) and on the rate leave both tables unsorted.
+            For Each grid In {f.DataGridView1, f.DataGridView2}
+                For Each column In {0, 0, 1}
+                    s.OnUi(Sub() mouse(grid, -1, column, {("OnMouseDown", 1), ("OnMouseUp", 1), ("OnMouseClick", 1)}))
+                Next
+                Assert.Equal({1, 2, 3, 4, 5}, s.OnUi(Function() grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells(0).Value)).ToArray()))
+            Next
             edit(f.DataGridView1, 0, 1, "25")
             edit(f.DataGridView2, 0, 2, "6.5")
             edit(f.DataGridView1, 1, 2, "many")
