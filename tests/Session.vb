@@ -147,13 +147,13 @@ Friend Class Session
                 End Function)
     End Sub
 
-    ''' <summary>On the UI thread, the forms that it opened.</summary>
-    Private Shared Function OpenForms() As IEnumerable(Of Form)
-        Return Application.OpenForms.Cast(Of Form)().Where(Function(f) Not f.InvokeRequired).ToList()
+    ''' <summary>On the UI thread, the modal dialogs shown that it opened, the first one first.</summary>
+    Private Shared Function Dialogs() As IEnumerable(Of Form)
+        Return Application.OpenForms.Cast(Of Form)().Where(Function(f) Not f.InvokeRequired AndAlso f.Modal AndAlso f.Visible).ToList()
     End Function
 
     Public Function Dialog() As Form
-        Return OnUi(Function() OpenForms().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible))
+        Return OnUi(Function() Dialogs().FirstOrDefault())
     End Function
 
     ''' <summary>
@@ -197,7 +197,7 @@ Friend Class Session
         Dim deadline = DateTime.Now.AddSeconds(10)
         Do Until Form.IsDisposed OrElse DateTime.Now > deadline
             Try
-                Form.BeginInvoke(New Action(Sub() Call If(OpenForms().LastOrDefault(Function(f) f.Modal AndAlso f.Visible), Form).Close()))
+                Form.BeginInvoke(New Action(Sub() Call If(Dialogs().LastOrDefault(), Form).Close()))
             Catch ex As InvalidOperationException
                 ' The window has just gone.
             End Try
