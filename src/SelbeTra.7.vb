@@ -200,11 +200,11 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
         dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        ' Time share is shown with two decimals as raw / 36000000 × 100 / dwf. With raw 36000000
-        ' and dwf 10, this shows 10.00. All supply and return time rows and their totals use the
-        ' 36000000 divisor.
-        If tsmiRu.Checked = True Then lbPodNakrTime.Text = "В режиме ""Накрутка"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodNakrTime.Text = "In the Mode ""Cheat"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        ' Time share is shown with two decimals as raw / 3600000 × 100 / dwf, the same hours as
+        ' dwf. With raw 3600000 and dwf 10, this shows 10.00. All supply and return time rows and
+        ' their totals use the 3600000 divisor.
+        If tsmiRu.Checked = True Then lbPodNakrTime.Text = "В режиме ""Накрутка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodNakrTime.Text = "In the Mode ""Cheat"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
 
         Adr += 1
 
@@ -230,8 +230,8 @@ Partial Public Class SelbeTra
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
         dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbPodPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodPeregrTime.Text = "In the Mode ""Overload"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbPodPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodPeregrTime.Text = "In the Mode ""Overload"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
         ' dSummPodTime is reset here and then accumulates overload, nominal and idle times only,
         ' matching the "3 modes" label. The cheat time above is not included.
         dSummPodTime = dbl1
@@ -260,8 +260,8 @@ Partial Public Class SelbeTra
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
         dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbPodNomTime.Text = "В режиме ""Номинальный"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodNomTime.Text = "In the Mode ""Nominal"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbPodNomTime.Text = "В режиме ""Номинальный"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodNomTime.Text = "In the Mode ""Nominal"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
         dSummPodTime += dbl1
 
         Adr += 1
@@ -288,14 +288,14 @@ Partial Public Class SelbeTra
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
         dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbPodXXTime.Text = "В режиме ""Холостой ход"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodXXTime.Text = "In the Mode ""Idle"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbPodXXTime.Text = "В режиме ""Холостой ход"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodXXTime.Text = "In the Mode ""Idle"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
         dSummPodTime += dbl1
 
         ' Same scale as the individual rows, so the shown total equals the sum of the three rows
         ' before rounding.
-        If tsmiRu.Checked = True Then lbPodSummTime.Text = "Суммарный по 3 режимам: " & Format(CType(dSummPodTime / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodSummTime.Text = "Summary 3 modes: " & Format(CType(dSummPodTime / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbPodSummTime.Text = "Суммарный по 3 режимам: " & Format(CType(dSummPodTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodSummTime.Text = "Summary 3 modes: " & Format(CType(dSummPodTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
 
         Adr += 1
 
@@ -426,8 +426,8 @@ Partial Public Class SelbeTra
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
         dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
 
-        If tsmiRu.Checked = True Then lbObrNakrTime.Text = "В режиме ""Накрутка"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrNakrTime.Text = "In the Mode ""Cheat"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbObrNakrTime.Text = "В режиме ""Накрутка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrNakrTime.Text = "In the Mode ""Cheat"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -450,8 +450,8 @@ Partial Public Class SelbeTra
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
         dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbObrPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrPeregrTime.Text = "In the Mode ""Overload"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbObrPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrPeregrTime.Text = "In the Mode ""Overload"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
         ' dSummObrTime is reset here and sums overload, nominal and idle times; the cheat time is
         ' left out.
         dSummObrTime = dbl1
@@ -478,8 +478,8 @@ Partial Public Class SelbeTra
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
         dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbObrNomTime.Text = "В режиме ""Номинальный"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrNomTime.Text = "In the Mode ""Nominal"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbObrNomTime.Text = "В режиме ""Номинальный"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrNomTime.Text = "In the Mode ""Nominal"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
         dSummObrTime += dbl1
 
         Adr += 1
@@ -504,13 +504,13 @@ Partial Public Class SelbeTra
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
         dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbObrXXTime.Text = "В режиме ""Холостой ход"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrXXTime.Text = "In the Mode ""Idle"": " & Format(CType(dbl1 / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbObrXXTime.Text = "В режиме ""Холостой ход"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrXXTime.Text = "In the Mode ""Idle"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
 
         dSummObrTime += dbl1
 
-        If tsmiRu.Checked = True Then lbObrSummTime.Text = "Суммарный по 3 режимам: " & Format(CType(dSummObrTime / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrSummTime.Text = "Summary 3 modes: " & Format(CType(dSummObrTime / CType(36000000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbObrSummTime.Text = "Суммарный по 3 режимам: " & Format(CType(dSummObrTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrSummTime.Text = "Summary 3 modes: " & Format(CType(dSummObrTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
 
         Adr += 1
 
