@@ -89,7 +89,20 @@ Partial Public Class SelbeTra
                 iFazaKalibr = 10
 
             Case 200 'запись eeprom
-                psSborkaEEPROM()
+                Try
+                    psSborkaEEPROM()
+                Catch ex As Exception
+                    ' A value that the image cannot hold, such as an interval above 255, stops the
+                    ' save before anything is sent, and the polling goes on.
+                    iFazaKalibr = 10
+                    If tsmiRu.Checked Then
+                        MessageBox.Show("Ошибка значения параметра! Проверьте введенные значения.", "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End If
+                    If tsmiEn.Checked Then
+                        MessageBox.Show("Parameter value error! Check the entered values.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End If
+                    Exit Sub
+                End Try
                 iFazaKalibr = 210
                 Timer1.Interval = 100
             Case 210
@@ -526,7 +539,20 @@ Partial Public Class SelbeTra
                 iFazaKalibr = 10
 
             Case 600 'запись Flash
-                psSborkaFLASH()
+                Try
+                    psSborkaFLASH()
+                Catch ex As Exception
+                    ' A value that the image cannot hold, such as an interval above 255, stops the
+                    ' save before anything is sent, and the polling goes on.
+                    iFazaKalibr = 10
+                    If tsmiRu.Checked Then
+                        MessageBox.Show("Ошибка значения параметра! Проверьте введенные значения.", "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End If
+                    If tsmiEn.Checked Then
+                        MessageBox.Show("Parameter value error! Check the entered values.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End If
+                    Exit Sub
+                End Try
                 iFazaKalibr = 610
                 Timer1.Interval = 100
             Case 610

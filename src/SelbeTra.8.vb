@@ -402,8 +402,8 @@ Partial Public Class SelbeTra
         'Интервал выдачи данных на выход К-линии и RS232
         Try
             ' Convert.ToByte rounds and throws above 255. The fallback Val reads only the leading
-            ' number, so "12 s" gives 12. If the result is still outside 0–255, CByte throws and
-            ' the exception leaves this method.
+            ' number, so "12 s" gives 12. If the result is still outside 0–255, CByte throws, and
+            ' the write phase in Timer1_Tick stops the save with a message.
             bufferEEPROM(492) = Convert.ToByte(Convert.ToDecimal(cbIntervalOmni.Text))
         Catch ex As Exception
             bufferEEPROM(492) = CByte(Val(cbIntervalOmni.Text))
@@ -543,9 +543,9 @@ Partial Public Class SelbeTra
                     s = InputBox("Enter the flow rate l/h", "Enter", "")
                 End If
                 ' Empty input (including Cancel) or text that is not a number makes
-                ' Convert.ToDecimal throw, and the catch leaves the cell unchanged. A flow of 0 is
-                ' accepted here but makes the image build divide by zero.
-                DTPod.Rows(e.RowIndex).Item(e.ColumnIndex) = Convert.ToDecimal(s)
+                ' Convert.ToDecimal throw, and the catch leaves the cell unchanged. A flow of 0,
+                ' which the image build divides by, leaves it unchanged too.
+                If Convert.ToDecimal(s) <> 0 Then DTPod.Rows(e.RowIndex).Item(e.ColumnIndex) = Convert.ToDecimal(s)
             End If
             If ((e.ColumnIndex = 2)) Then
                 If tsmiRu.Checked = True Then
@@ -574,7 +574,7 @@ Partial Public Class SelbeTra
                     s = InputBox("Enter the flow rate l/h", "Enter", "")
                 End If
                 ' Same rules as DataGridView1, applied to DTObr.
-                DTObr.Rows(e.RowIndex).Item(e.ColumnIndex) = Convert.ToDecimal(s)
+                If Convert.ToDecimal(s) <> 0 Then DTObr.Rows(e.RowIndex).Item(e.ColumnIndex) = Convert.ToDecimal(s)
             End If
             If ((e.ColumnIndex = 2)) Then
                 If tsmiRu.Checked = True Then

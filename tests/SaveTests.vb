@@ -60,16 +60,18 @@ Public Class SaveTests
             edit(f.DataGridView1, 0, 1, "25")
             edit(f.DataGridView2, 0, 2, "6.5")
             edit(f.DataGridView1, 1, 2, "many")
-            Dim cells = Function() {CDec(f.DataGridView1.Rows(0).Cells(1).Value), CDec(f.DataGridView2.Rows(0).Cells(2).Value), CDec(f.DataGridView1.Rows(1).Cells(2).Value)}
-            Assert.Equal({25D, 6.5D, 5D}, s.OnUi(cells))
+            edit(f.DataGridView2, 1, 1, "0")
+            Dim cells = Function() {CDec(f.DataGridView1.Rows(0).Cells(1).Value), CDec(f.DataGridView2.Rows(0).Cells(2).Value), CDec(f.DataGridView1.Rows(1).Cells(2).Value),
+                                    CDec(f.DataGridView2.Rows(1).Cells(1).Value)}
+            Assert.Equal({25D, 6.5D, 5D, 36D}, s.OnUi(cells))
             s.Save(f.btnSaveKonfig1)
-            Assert.Equal({25D, 6.5D, 5D}, s.OnUi(cells))
+            Assert.Equal({25D, 6.5D, 5D, 36D}, s.OnUi(cells))
             Assert.Equal(18D, s.OnUi(Function() CDec(f.DataGridView2.Rows(0).Cells(1).Value)))
         End Using
     End Sub
 
     <Fact>
-    Public Sub SavingStopsAtABadThresholdACancelledOrWrongCodeAndARefusedPassword()
+    Public Sub SavingStopsAtABadThresholdACancelledOrWrongCodeARefusedPasswordAndAnIntervalAbove255()
         Using s As New Session("--type 11")
             Dim f = s.Form
             s.WaitForRead()
@@ -91,6 +93,10 @@ Public Class SaveTests
             s.Answer("OK", "2222")
             Assert.Contains("Пароль не верен!", s.Answer("OK"))
             Assert.Contains(s.MeterLines(), Function(l) l.StartsWith("81"))
+            s.OnUi(Sub() f.cbIntervalOmni.Text = "300")
+            s.Click(f.btnSaveKonfig1)
+            s.Answer("OK", "1111")
+            Assert.Contains("Ошибка значения параметра!", s.Answer("OK"))
             Assert.DoesNotContain(s.MeterLines(), Function(l) l.StartsWith("94"))
         End Using
     End Sub
