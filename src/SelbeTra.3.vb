@@ -265,8 +265,8 @@ Partial Public Class SelbeTra
                         End If
                         rtbTemp.Select(rtbTemp.Text.Length, 0)
                         rtbTemp.ScrollToCaret()
-                        Array.Clear(bufferEEPROM, 0, bufferEEPROM.GetUpperBound(0))
-                        Array.Clear(buffFlash, 0, buffFlash.GetUpperBound(0))
+                        Array.Clear(bufferEEPROM, 0, bufferEEPROM.Length)
+                        Array.Clear(buffFlash, 0, buffFlash.Length)
                         Exit Sub
                     End If
                     ' bufferRX(0) counts the bytes gathered so far and data starts at index 1, so

@@ -278,7 +278,7 @@ Partial Public Class SelbeTra
         Do
             '-----проверка иниц байты+номер запроса+ сколько байт+пакет его CRC
             If bufferRXKline(0) < 4 Then Return (0)  'если общее количество принятых символов < 4,то выходим
-            If (bufferRXKline(1) = &H55) Or (bufferRX(1) = &H54) Then  'инициирующий байт адреса приема - "T"
+            If (bufferRXKline(1) = &H55) Or (bufferRXKline(1) = &H54) Then  'инициирующий байт адреса приема - "T"
                 ' A length of 60 or more is taken as a false start, and the frame is resynced one
                 ' byte later.
                 If bufferRXKline(2) < 60 Then

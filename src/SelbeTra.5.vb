@@ -819,7 +819,8 @@ Partial Public Class SelbeTra
             ' machine's byte order, which is little-endian on Windows with .NET Framework, so the
             ' first byte of each group is the lowest.
             Dim b_bteArr(3) As Byte
-            Dim int_t1, int_t2, int_tipChamber, int_t3, int_t4, int_Impet As Integer
+            Dim int_t2, int_tipChamber, int_t4, int_Impet As Integer
+            Dim int_t1, int_t3 As UInt32
             Dim uint_statusDatcika As UInt32
             Dim float_temperaturaPodachi, float_temperaturaObratki As Single
 
@@ -835,9 +836,7 @@ Partial Public Class SelbeTra
                 b_bteArr(1) = bufferRXWorkKline(8)
                 b_bteArr(2) = bufferRXWorkKline(9)
                 b_bteArr(3) = bufferRXWorkKline(10)
-                ' ToUInt32 is assigned to an Integer. With VB integer overflow checks on, a value
-                ' of &H80000000 or more throws here. The outer Catch then drops the whole reply,
-                ' including the status message at the end. The same applies to int_t3 below.
+                ' The periods t1 and t3 are unsigned, so &H80000000 and above are kept as they are.
                 int_t1 = BitConverter.ToUInt32(b_bteArr, 0)
 
                 b_bteArr(0) = bufferRXWorkKline(11)
@@ -1194,14 +1193,12 @@ Partial Public Class SelbeTra
 
                 If tsmiRu.Checked = True Then
                     ' The total adds only idle, nominal and overload. The cheat and negative
-                    ' volumes are shown separately and are not included. The sum is taken in
-                    ' Integer before dividing. If it overflows and throws, the Catch ends the
-                    ' block after the earlier labels were already updated, and the status message
-                    ' is not set.
-                    lbDifSumm.Text = "Суммарный объем: " + Format((int_t3 + int_t2 + int_t1) / 100, "0.00")
+                    ' volumes are shown separately and are not included. The sum is taken in Long,
+                    ' so three counters near the Integer limit do not overflow.
+                    lbDifSumm.Text = "Суммарный объем: " + Format((CLng(int_t3) + int_t2 + int_t1) / 100, "0.00")
                 End If
                 If tsmiEn.Checked = True Then
-                    lbDifSumm.Text = "Total Volume: " + Format((int_t3 + int_t2 + int_t1) / 100, "0.00")
+                    lbDifSumm.Text = "Total Volume: " + Format((CLng(int_t3) + int_t2 + int_t1) / 100, "0.00")
                 End If
 
                 b_bteArr(0) = bufferRXWorkKline(19)
@@ -1279,10 +1276,10 @@ Partial Public Class SelbeTra
 
                 ' As in the &H76 reply, the total leaves out the cheat volume.
                 If tsmiRu.Checked = True Then
-                    lbPodSumm.Text = "Суммарный объем: " + Format((int_t3 + int_t2 + int_t1) / 100, "0.00")
+                    lbPodSumm.Text = "Суммарный объем: " + Format((CLng(int_t3) + int_t2 + int_t1) / 100, "0.00")
                 End If
                 If tsmiEn.Checked = True Then
-                    lbPodSumm.Text = "Cumulative Volume: " + Format((int_t3 + int_t2 + int_t1) / 100, "0.00")
+                    lbPodSumm.Text = "Cumulative Volume: " + Format((CLng(int_t3) + int_t2 + int_t1) / 100, "0.00")
                 End If
                 strPriemPoslSoobchenieKline = "Прочитаны данные проверки"
             Catch ex As Exception
@@ -1345,10 +1342,10 @@ Partial Public Class SelbeTra
 
                 ' The total again covers idle, nominal and overload only.
                 If tsmiRu.Checked = True Then
-                    lbObrSumm.Text = "Суммарный объем: " + Format((int_t3 + int_t2 + int_t1) / 100, "0.00")
+                    lbObrSumm.Text = "Суммарный объем: " + Format((CLng(int_t3) + int_t2 + int_t1) / 100, "0.00")
                 End If
                 If tsmiEn.Checked = True Then
-                    lbObrSumm.Text = "Cumulative Volume: " + Format((int_t3 + int_t2 + int_t1) / 100, "0.00")
+                    lbObrSumm.Text = "Cumulative Volume: " + Format((CLng(int_t3) + int_t2 + int_t1) / 100, "0.00")
                 End If
                 strPriemPoslSoobchenieKline = "Прочитаны данные проверки"
             Catch ex As Exception
