@@ -92,15 +92,7 @@ Partial Public Class SelbeTra
                 Try
                     psSborkaEEPROM()
                 Catch ex As Exception
-                    ' A value that the image cannot hold, such as an interval above 255, stops the
-                    ' save before anything is sent, and the polling goes on.
-                    iFazaKalibr = 10
-                    If tsmiRu.Checked Then
-                        MessageBox.Show("Ошибка значения параметра! Проверьте введенные значения.", "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    End If
-                    If tsmiEn.Checked Then
-                        MessageBox.Show("Parameter value error! Check the entered values.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    End If
+                    sOshibkaSborki()
                     Exit Sub
                 End Try
                 iFazaKalibr = 210
@@ -542,15 +534,7 @@ Partial Public Class SelbeTra
                 Try
                     psSborkaFLASH()
                 Catch ex As Exception
-                    ' A value that the image cannot hold, such as an interval above 255, stops the
-                    ' save before anything is sent, and the polling goes on.
-                    iFazaKalibr = 10
-                    If tsmiRu.Checked Then
-                        MessageBox.Show("Ошибка значения параметра! Проверьте введенные значения.", "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    End If
-                    If tsmiEn.Checked Then
-                        MessageBox.Show("Parameter value error! Check the entered values.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    End If
+                    sOshibkaSborki()
                     Exit Sub
                 End Try
                 iFazaKalibr = 610
@@ -633,6 +617,20 @@ Partial Public Class SelbeTra
             Case 690
                 iFazaKalibr = 0
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' A value that the image cannot hold, such as an interval above 255, stops the save before
+    ''' anything is sent; the polling goes on and the user is told.
+    ''' </summary>
+    Private Sub sOshibkaSborki()
+        iFazaKalibr = 10
+        If tsmiRu.Checked Then
+            MessageBox.Show("Ошибка значения параметра! Проверьте введенные значения.", "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+        If tsmiEn.Checked Then
+            MessageBox.Show("Parameter value error! Check the entered values.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
     End Sub
 
     Private Sub sReloadConfigDat()
