@@ -625,6 +625,10 @@ Partial Public Class SelbeTra
     ''' </summary>
     Private Sub sOshibkaSborki()
         iFazaKalibr = 10
+        sOshibkaZnacheniya()
+    End Sub
+
+    Private Sub sOshibkaZnacheniya()
         If tsmiRu.Checked Then
             MessageBox.Show("Ошибка значения параметра! Проверьте введенные значения.", "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If

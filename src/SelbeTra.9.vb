@@ -35,9 +35,9 @@ Partial Public Class SelbeTra
                 iNomKoeffKorr = 2
             End If
             ' This also runs when no mode is checked, and then the index and value from the
-            ' previous press are kept. Any parse failure above lands in the empty Catch, so the
-            ' phase, interval and label keep their old state. A branch that finished before the
-            ' failure keeps its effect.
+            ' previous press are kept. Any parse failure above lands in the Catch, which shows a
+            ' parameter value error, and the phase, interval and label keep their old state. A
+            ' branch that finished before the failure keeps its effect.
             iFazaKalibr = 50
             ' The phase and interval are set after the index and value. The Windows Forms timer
             ' ticks on the UI thread, so it cannot run until this handler returns.
@@ -45,6 +45,7 @@ Partial Public Class SelbeTra
             ' The label shows the rounded value stored above, so it always matches the combo text.
             Me.lbPodKoeff.Text = Format(sNomKoeffKorrZnach, "0.0000")
         Catch ex As Exception
+            sOshibkaZnacheniya()
 
         End Try
 
@@ -76,6 +77,7 @@ Partial Public Class SelbeTra
             Me.Timer1.Interval = 10
             Me.lbPodKoeff.Text = Format(sNomKoeffKorrZnach, "0.0000")
         Catch ex As Exception
+            sOshibkaZnacheniya()
 
         End Try
 
@@ -106,6 +108,7 @@ Partial Public Class SelbeTra
             Me.Timer1.Interval = 10
             Me.lbObrKoeff.Text = Format(sNomKoeffKorrZnach, "0.0000")
         Catch ex As Exception
+            sOshibkaZnacheniya()
 
         End Try
 
@@ -137,6 +140,7 @@ Partial Public Class SelbeTra
             Me.Timer1.Interval = 10
             Me.lbObrKoeff.Text = Format(sNomKoeffKorrZnach, "0.0000")
         Catch ex As Exception
+            sOshibkaZnacheniya()
 
         End Try
 
@@ -167,6 +171,7 @@ Partial Public Class SelbeTra
             Me.Timer1.Interval = 10
             Me.lbDifKoeff.Text = Format(sNomKoeffKorrZnach, "0.0000")
         Catch ex As Exception
+            sOshibkaZnacheniya()
 
         End Try
 
@@ -198,6 +203,7 @@ Partial Public Class SelbeTra
             Me.Timer1.Interval = 10
             Me.lbDifKoeff.Text = Format(sNomKoeffKorrZnach, "0.0000")
         Catch ex As Exception
+            sOshibkaZnacheniya()
 
         End Try
 

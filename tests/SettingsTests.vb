@@ -23,7 +23,7 @@ Public Class SettingsTests
             s.OnUi(Sub() f.cbKoeffPodPeregr.Text = "one")
             Dim before = s.MeterLines().Length
             s.Click(f.btnUpPodKoeff)
-            Threading.Thread.Sleep(500)
+            s.Answer("OK")
             Assert.Equal({"1.0000", "1.0000", "1.0000"}, s.OnUi(labels))
             Assert.DoesNotContain(s.MeterLines().Skip(before), Function(l) l.StartsWith("65"))
             s.Click(f.btnReload)
