@@ -1,6 +1,6 @@
 Imports System
-Imports TeeChart
-Imports TeeChart.Styles
+Imports Steema.TeeChart
+Imports Steema.TeeChart.Styles
 Imports System.IO.Ports
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
