@@ -8,35 +8,35 @@ Partial Public Class SelbeTra
     ''' </summary>
     Private Sub sSbrosDat()
         'сбросить данные
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(1)
-        bufferTXKline(2) = CByte(&HFF)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 1
+        bufferTXKline(2) = &HFF
         bufferTXKline(3) = sCRCTX(bufferTXKline)
         SerialPort1.Write(bufferTXKline, 0, 4)
     End Sub
 
     '==============erase
     Public Sub sEraseConfig()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(2)
-        bufferTXKline(2) = CByte(&H70)
-        bufferTXKline(3) = CByte(2)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 2
+        bufferTXKline(2) = &H70
+        bufferTXKline(3) = 2
         bufferTXKline(4) = sCRCTX(bufferTXKline)
         SerialPort1.Write(bufferTXKline, 0, 5)
     End Sub
 
     '===============подготовка к обмену Онлайн вкл
     Private Sub sDatOnLineOn()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(8)
-        bufferTXKline(2) = CByte(&H81)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 8
+        bufferTXKline(2) = &H81
         ' The device number goes out little-endian. For example, &H00012345 is sent as 45 23 01
         ' 00.
         bufferTXKline(3) = CByte(NomerPriboraProduction Mod 256)
         bufferTXKline(4) = CByte((NomerPriboraProduction >> 8) Mod 256)
         bufferTXKline(5) = CByte((NomerPriboraProduction >> 16) Mod 256)
         bufferTXKline(6) = CByte((NomerPriboraProduction >> 24) Mod 256)
-        bufferTXKline(7) = CByte(1)
+        bufferTXKline(7) = 1
         ' Only the low 16 bits of UserPassword are sent.
         bufferTXKline(8) = CByte(UserPassword Mod 256)
         bufferTXKline(9) = CByte((UserPassword >> 8) Mod 256)
@@ -46,36 +46,36 @@ Partial Public Class SelbeTra
 
     '===============подготовка к обмену Онлайн выкл
     Private Sub sDatOnLineOff()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(1)
-        bufferTXKline(2) = CByte(&H8F)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 1
+        bufferTXKline(2) = &H8F
         bufferTXKline(3) = sCRCTX(bufferTXKline)
         SerialPort1.Write(bufferTXKline, 0, 4)
     End Sub
 
     '===============================================
     Private Sub sDatStartKalibr()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(1)
-        bufferTXKline(2) = CByte(&H61)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 1
+        bufferTXKline(2) = &H61
         bufferTXKline(3) = sCRCTX(bufferTXKline)
         SerialPort1.Write(bufferTXKline, 0, 4)
     End Sub
 
     '===============================================
     Private Sub sDatStopKalibr()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(1)
-        bufferTXKline(2) = CByte(&H62)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 1
+        bufferTXKline(2) = &H62
         bufferTXKline(3) = sCRCTX(bufferTXKline)
         SerialPort1.Write(bufferTXKline, 0, 4)
     End Sub
 
     '===============================================
     Private Sub sZaprosDateKalib()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(1)
-        bufferTXKline(2) = CByte(&H63)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 1
+        bufferTXKline(2) = &H63
         bufferTXKline(3) = sCRCTX(bufferTXKline)
         SerialPort1.Write(bufferTXKline, 0, 4)
     End Sub
@@ -83,9 +83,9 @@ Partial Public Class SelbeTra
     '===============================================
     Private Sub psWriteKoeff()
         Dim btemp(3) As Byte
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(6)
-        bufferTXKline(2) = CByte(&H65)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 6
+        bufferTXKline(2) = &H65
         ' iNomKoeffKorr must be 0..255, or CByte throws OverflowException.
         bufferTXKline(3) = CByte(iNomKoeffKorr)
         ' BitConverter uses the machine's byte order, which is little-endian on the usual Windows
@@ -108,12 +108,12 @@ Partial Public Class SelbeTra
         'TXBuffer(4) - AdrHi
         'TXBuffer(5) - Kol
         Dim i As Long
-        bufferTXKline(0) = CByte(&H54)
+        bufferTXKline(0) = &H54
         ' The length is 4 (command, address lo, address hi, count) plus uiKol data bytes, so uiKol
         ' above 251 makes CByte throw. For example, uiKol=16 gives length 20, the CRC at index 22
         ' and a 23-byte frame.
         bufferTXKline(1) = CByte(uiKol + 4)
-        bufferTXKline(2) = CByte(&H94)
+        bufferTXKline(2) = &H94
         bufferTXKline(3) = CByte(uiAdr Mod 256)
         bufferTXKline(4) = CByte((uiAdr >> 8) Mod 256)
         bufferTXKline(5) = CByte(uiKol)
@@ -129,9 +129,9 @@ Partial Public Class SelbeTra
 
     '===============последовательн чтение из еепром
     Private Sub psReadEEPROM()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(4)
-        bufferTXKline(2) = CByte(&H93)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 4
+        bufferTXKline(2) = &H93
         bufferTXKline(3) = CByte(iAddrEEPROM Mod &H100) 'стартовый адрес lo
         bufferTXKline(4) = CByte((iAddrEEPROM >> 8) Mod &H100) 'стартовый адрес hi
         bufferTXKline(5) = 16 'kol
@@ -141,9 +141,9 @@ Partial Public Class SelbeTra
 
     '===========стереть Flash
     Private Sub psEraseFLASH()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(3)
-        bufferTXKline(2) = CByte(&H91)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 3
+        bufferTXKline(2) = &H91
         bufferTXKline(3) = CByte(iAddrEEPROM Mod &H100) 'стартовый адрес lo
         bufferTXKline(4) = CByte((iAddrEEPROM >> 8) Mod &H100) 'стартовый адрес hi
         bufferTXKline(5) = sCRCTX(bufferTXKline)
@@ -152,25 +152,25 @@ Partial Public Class SelbeTra
 
     '===========прочитать Flash
     Private Sub psReadFLASH()
-        bufferTXKline(0) = CByte(&H54)
-        bufferTXKline(1) = CByte(4)
-        bufferTXKline(2) = CByte(&H90)
+        bufferTXKline(0) = &H54
+        bufferTXKline(1) = 4
+        bufferTXKline(2) = &H90
         bufferTXKline(3) = CByte(iAddrEEPROM Mod &H100) 'стартовый адрес FLASH lo
         bufferTXKline(4) = CByte((iAddrEEPROM >> 8) Mod &H100) 'стартовый адрес FLASH hi
-        bufferTXKline(5) = CByte(32) 'количество байт для чтения - всегда 128 (32*4)
+        bufferTXKline(5) = 32 'количество байт для чтения - всегда 128 (32*4)
         bufferTXKline(6) = sCRCTX(bufferTXKline)
         SerialPort1.Write(bufferTXKline, 0, 7)
     End Sub
 
     'Запись 32 слов по адресу
     Private Sub psLoadFLASH()
-        bufferTXKline(0) = CByte(&H54)
+        bufferTXKline(0) = &H54
         ' 36 is the 4 header bytes plus the 32 data bytes.
-        bufferTXKline(1) = CByte(36)
-        bufferTXKline(2) = CByte(&H92)
+        bufferTXKline(1) = 36
+        bufferTXKline(2) = &H92
         bufferTXKline(3) = CByte(iAddrEEPROM Mod &H100) 'стартовый адрес FLASH lo
         bufferTXKline(4) = CByte((iAddrEEPROM >> 8) Mod &H100) 'стартовый адрес FLASH hi
-        bufferTXKline(5) = CByte(32)
+        bufferTXKline(5) = 32
         Dim i As Integer
         For i = 0 To 31
             ' buffFlash(0) maps to device address 53248. For example, iAddrEEPROM=53280 sends
@@ -215,10 +215,10 @@ Partial Public Class SelbeTra
                     ' >> 1) Xor &H8C, a reflected CRC-8 that starts from 0.
                     crc = CByte(crc + &H80)
                 Else
-                    crc = CByte(crc >> 1)
+                    crc = crc >> 1
                 End If
 
-                next_byte = CByte(next_byte >> 1)
+                next_byte = next_byte >> 1
             Next h
         Next i
 
@@ -245,10 +245,10 @@ Partial Public Class SelbeTra
                     crc = crc >> 1
                     crc = CByte(crc + &H80)
                 Else
-                    crc = CByte(crc >> 1)
+                    crc = crc >> 1
                 End If
 
-                next_byte = CByte(next_byte >> 1)
+                next_byte = next_byte >> 1
             Next h
         Next i
 
