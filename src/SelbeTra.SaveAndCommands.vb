@@ -35,7 +35,7 @@ Partial Public Class SelbeTra
         For i = 0 To 4
             '-------------------------------ОМНИ -------------------------------------
 
-            If (TipPribora = &H41Ul) Or (TipPribora = &H42Ul) Or (TipPribora = &H43Ul) Or (TipPribora = &H44Ul) Or (TipPribora = &H45Ul) Or (TipPribora = &H46Ul) Or (TipPribora = &H47Ul) Or (TipPribora = &H48Ul) Or (TipPribora = &H49Ul) Or (TipPribora = &H31Ul) Or (TipPribora = &H32Ul) Or (TipPribora = &H33Ul) Or (TipPribora = &H34Ul) Or (TipPribora = &H35Ul) Or (TipPribora = &H36Ul) Or (TipPribora = &H37Ul) Or (TipPribora = &H38Ul) Or (TipPribora = &H39Ul) Or (TipPribora = &H40Ul) Or (TipPribora = &H30Ul) Then
+            If (TipPribora = &H41) Or (TipPribora = &H42) Or (TipPribora = &H43) Or (TipPribora = &H44) Or (TipPribora = &H45) Or (TipPribora = &H46) Or (TipPribora = &H47) Or (TipPribora = &H48) Or (TipPribora = &H49) Or (TipPribora = &H31) Or (TipPribora = &H32) Or (TipPribora = &H33) Or (TipPribora = &H34) Or (TipPribora = &H35) Or (TipPribora = &H36) Or (TipPribora = &H37) Or (TipPribora = &H38) Or (TipPribora = &H39) Or (TipPribora = &H40) Or (TipPribora = &H30) Then
                 '--Резонаторный (одно кольцо)
                 masBytesUInt32 = BitConverter.GetBytes(Convert.ToInt32(DTPod.Rows(i).Item(2) / 10 * (1179648 / DTPod.Rows(i).Item(1))))
             Else
@@ -60,11 +60,11 @@ Partial Public Class SelbeTra
             bufferEEPROM(i * 4 + 23) = masBytesUInt32(3)
 
             '--------------------------------------------------------
-            If (TipPribora = &H11Ul) Or (TipPribora = &H12Ul) Or (TipPribora = &H13Ul) Or (TipPribora = &H14Ul) Or (TipPribora = &H15Ul) Or (TipPribora = &H16Ul) Or (TipPribora = &H17Ul) Or (TipPribora = &H18Ul) Or (TipPribora = &H19Ul) Or (TipPribora = &H1AUl) Or (TipPribora = &H1BUl) Or (TipPribora = &H1CUl) Or (TipPribora = &H1DUl) Or (TipPribora = &H1EUl) Or (TipPribora = &H1FUl) Or (TipPribora = &H31Ul) Or (TipPribora = &H32Ul) Or (TipPribora = &H33Ul) Or (TipPribora = &H34Ul) Or (TipPribora = &H35Ul) Or (TipPribora = &H36Ul) Or (TipPribora = &H37Ul) Or (TipPribora = &H38Ul) Or (TipPribora = &H39Ul) Or (TipPribora = &H3AUl) Or (TipPribora = &H3BUl) Or (TipPribora = &H3CUl) Or (TipPribora = &H3DUl) Or (TipPribora = &H3EUl) Or (TipPribora = &H3FUl) Or (TipPribora = &H10Ul) Or (TipPribora = &H30Ul) Then
+            If (TipPribora = &H11) Or (TipPribora = &H12) Or (TipPribora = &H13) Or (TipPribora = &H14) Or (TipPribora = &H15) Or (TipPribora = &H16) Or (TipPribora = &H17) Or (TipPribora = &H18) Or (TipPribora = &H19) Or (TipPribora = &H1A) Or (TipPribora = &H1B) Or (TipPribora = &H1C) Or (TipPribora = &H1D) Or (TipPribora = &H1E) Or (TipPribora = &H1F) Or (TipPribora = &H31) Or (TipPribora = &H32) Or (TipPribora = &H33) Or (TipPribora = &H34) Or (TipPribora = &H35) Or (TipPribora = &H36) Or (TipPribora = &H37) Or (TipPribora = &H38) Or (TipPribora = &H39) Or (TipPribora = &H3A) Or (TipPribora = &H3B) Or (TipPribora = &H3C) Or (TipPribora = &H3D) Or (TipPribora = &H3E) Or (TipPribora = &H3F) Or (TipPribora = &H10) Or (TipPribora = &H30) Then
 
                 '---настройки Обратного ИПР только для существующих приборов
 
-                If (TipPribora = &H31Ul) Or (TipPribora = &H32Ul) Or (TipPribora = &H33Ul) Or (TipPribora = &H34Ul) Or (TipPribora = &H35Ul) Or (TipPribora = &H36Ul) Or (TipPribora = &H37Ul) Or (TipPribora = &H38Ul) Or (TipPribora = &H39Ul) Or (TipPribora = &H30Ul) Then
+                If (TipPribora = &H31) Or (TipPribora = &H32) Or (TipPribora = &H33) Or (TipPribora = &H34) Or (TipPribora = &H35) Or (TipPribora = &H36) Or (TipPribora = &H37) Or (TipPribora = &H38) Or (TipPribora = &H39) Or (TipPribora = &H30) Then
                     '--Резонаторный (одно кольцо)
                     masBytesUInt32 = BitConverter.GetBytes(Convert.ToInt32(DTObr.Rows(i).Item(2) / 10 * (1179648 / DTObr.Rows(i).Item(1))))
                 Else
