@@ -59,7 +59,7 @@ Partial Public Class SelbeTra
         ' 4293918725. Decimal is used because, with a high word near UInt32.MaxValue, the product
         ' is about 1.8E19. That is beyond Int64 but exact in Decimal. Every counter below is
         ' combined with this same formula.
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         ' Volumes are shown as the raw count divided by 1000000 with three decimals, so 1234567 is
         ' shown as 1.235. The English line runs second, so if both language items are checked the
         ' English text wins. If neither is checked, the label keeps its previous text; this holds
@@ -87,7 +87,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbPodPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbPodPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dbl1 / 1000000, "0.000")
         ' dSummPod is assigned here, not added to, so the total restarts on every call. The
@@ -115,7 +115,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbPodNom.Text = "Объем в режиме ""Номинальный"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbPodNom.Text = "Volume in the Mode ""Nominal"": " & Format(dbl1 / 1000000, "0.000")
         dSummPod += dbl1
@@ -140,7 +140,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbPodXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbPodXX.Text = "Volume in the Mode ""Idle"": " & Format(dbl1 / 1000000, "0.000")
         dSummPod += dbl1
@@ -164,9 +164,9 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(321)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         ' Example: a raw count of 36000000 gives dwf = 10.
-        Dim dwf As Decimal = dbl1 / CType(3600000L, Decimal)
+        Dim dwf As Decimal = dbl1 / 3600000
         ' A zero base would make every percentage below divide by zero and throw
         ' DivideByZeroException. The fallback equals 1000 / 3600000, the value a raw count of 1000
         ' would give.
@@ -199,12 +199,12 @@ Partial Public Class SelbeTra
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         ' Time share is shown with two decimals as raw / 3600000 × 100 / dwf, the same hours as
         ' dwf. With raw 3600000 and dwf 10, this shows 10.00. All supply and return time rows and
         ' their totals use the 3600000 divisor.
-        If tsmiRu.Checked = True Then lbPodNakrTime.Text = "В режиме ""Накрутка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodNakrTime.Text = "In the Mode ""Cheat"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbPodNakrTime.Text = "В режиме ""Накрутка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodNakrTime.Text = "In the Mode ""Cheat"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
 
@@ -229,9 +229,9 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbPodPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodPeregrTime.Text = "In the Mode ""Overload"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbPodPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodPeregrTime.Text = "In the Mode ""Overload"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         ' dSummPodTime is reset here and then accumulates overload, nominal and idle times only,
         ' matching the "3 modes" label. The cheat time above is not included.
         dSummPodTime = dbl1
@@ -259,9 +259,9 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbPodNomTime.Text = "В режиме ""Номинальный"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodNomTime.Text = "In the Mode ""Nominal"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbPodNomTime.Text = "В режиме ""Номинальный"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodNomTime.Text = "In the Mode ""Nominal"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         dSummPodTime += dbl1
 
         Adr += 1
@@ -287,15 +287,15 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbPodXXTime.Text = "В режиме ""Холостой ход"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodXXTime.Text = "In the Mode ""Idle"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbPodXXTime.Text = "В режиме ""Холостой ход"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodXXTime.Text = "In the Mode ""Idle"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         dSummPodTime += dbl1
 
         ' Same scale as the individual rows, so the shown total equals the sum of the three rows
         ' before rounding.
-        If tsmiRu.Checked = True Then lbPodSummTime.Text = "Суммарный по 3 режимам: " & Format(CType(dSummPodTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodSummTime.Text = "Summary 3 modes: " & Format(CType(dSummPodTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbPodSummTime.Text = "Суммарный по 3 режимам: " & Format(dSummPodTime / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodSummTime.Text = "Summary 3 modes: " & Format(dSummPodTime / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
 
@@ -319,7 +319,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbObrNakr.Text = "Объем в режиме ""Накрутка"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbObrNakr.Text = "Volume in the Mode ""Cheat"": " & Format(dbl1 / 1000000, "0.000")
 
@@ -343,7 +343,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbObrPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbObrPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dbl1 / 1000000, "0.000")
         ' The return-channel volume total is reset on each call like dSummPod, and again excludes
@@ -371,7 +371,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbObrNom.Text = "Объем в режиме ""Номинальный"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbObrNom.Text = "Volume in the Mode ""Nominal"": " & Format(dbl1 / 1000000, "0.000")
         dSummObr += dbl1
@@ -397,7 +397,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbObrXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbObrXX.Text = "Volume in the Mode ""Idle"": " & Format(dbl1 / 1000000, "0.000")
         dSummObr += dbl1
@@ -424,10 +424,10 @@ Partial Public Class SelbeTra
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
 
-        If tsmiRu.Checked = True Then lbObrNakrTime.Text = "В режиме ""Накрутка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrNakrTime.Text = "In the Mode ""Cheat"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbObrNakrTime.Text = "В режиме ""Накрутка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrNakrTime.Text = "In the Mode ""Cheat"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -449,9 +449,9 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbObrPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrPeregrTime.Text = "In the Mode ""Overload"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbObrPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrPeregrTime.Text = "In the Mode ""Overload"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         ' dSummObrTime is reset here and sums overload, nominal and idle times; the cheat time is
         ' left out.
         dSummObrTime = dbl1
@@ -477,9 +477,9 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbObrNomTime.Text = "В режиме ""Номинальный"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrNomTime.Text = "In the Mode ""Nominal"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbObrNomTime.Text = "В режиме ""Номинальный"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrNomTime.Text = "In the Mode ""Nominal"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         dSummObrTime += dbl1
 
         Adr += 1
@@ -503,14 +503,14 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbObrXXTime.Text = "В режиме ""Холостой ход"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrXXTime.Text = "In the Mode ""Idle"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbObrXXTime.Text = "В режиме ""Холостой ход"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrXXTime.Text = "In the Mode ""Idle"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
 
         dSummObrTime += dbl1
 
-        If tsmiRu.Checked = True Then lbObrSummTime.Text = "Суммарный по 3 режимам: " & Format(CType(dSummObrTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrSummTime.Text = "Summary 3 modes: " & Format(CType(dSummObrTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbObrSummTime.Text = "Суммарный по 3 режимам: " & Format(dSummObrTime / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrSummTime.Text = "Summary 3 modes: " & Format(dSummObrTime / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
 
@@ -534,7 +534,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbDifNakr.Text = "Объем в режиме ""Накрутка"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbDifNakr.Text = "Volume in the Mode ""Cheat"": " & Format(dbl1 / 1000000, "0.000")
 
@@ -558,7 +558,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbDifPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbDifPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dbl1 / 1000000, "0.000")
         ' The differential channel has five volume counters in order: cheat, overload, nominal,
@@ -585,7 +585,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbDifNom.Text = "Объем в режиме ""Номинальный"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbDifNom.Text = "Volume in the Mode ""Nominal"": " & Format(dbl1 / 1000000, "0.000")
         dSummDif += dbl1
@@ -610,7 +610,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         If tsmiRu.Checked = True Then lbDifXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dbl1 / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbDifXX.Text = "Volume in the Mode ""Idle"": " & Format(dbl1 / 1000000, "0.000")
         dSummDif += dbl1
@@ -620,7 +620,7 @@ Partial Public Class SelbeTra
         ' The comparison is on the raw count, not on the value divided by 1000000. The counters
         ' are whole numbers, so GroupBox28 stays enabled only when the overload, nominal and idle
         ' differential volumes are all zero. A combined count of 1 or more disables it.
-        If Convert.ToDouble(dSummDif) > 0.1 Then GroupBox28.Enabled = False Else GroupBox28.Enabled = True
+        If dSummDif > 0.1 Then GroupBox28.Enabled = False Else GroupBox28.Enabled = True
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -642,7 +642,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         ' The negative-mode volume is read after the total has been shown, and it is never added
         ' to dSummDif.
         If tsmiRu.Checked = True Then lbDifOtr.Text = "Объем в режиме ""Отрицательный"": " & Format(dbl1 / 1000000, "0.000")
@@ -667,12 +667,12 @@ Partial Public Class SelbeTra
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         ' Differential time shares are computed as raw / 3600000 × 100 / dwf, so raw 3600000 with
         ' dwf 10 shows 10.00. All five differential time rows and their total use the 3600000
         ' divisor.
-        If tsmiRu.Checked = True Then lbDifNakrTime.Text = "В режиме ""Накрутка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifNakrTime.Text = "In the Mode ""Cheat"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbDifNakrTime.Text = "В режиме ""Накрутка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifNakrTime.Text = "In the Mode ""Cheat"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -693,9 +693,9 @@ Partial Public Class SelbeTra
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbDifPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifPeregrTime.Text = "In the Mode ""Overload"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbDifPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifPeregrTime.Text = "In the Mode ""Overload"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         ' dSummDifTime is reset here and sums overload, nominal and idle times only. Neither the
         ' cheat time above nor the negative time below is included.
         dSummDifTime = dbl1
@@ -719,9 +719,9 @@ Partial Public Class SelbeTra
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbDifNomTime.Text = "В режиме ""Номинальный"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifNomTime.Text = "In the Mode ""Nominal"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbDifNomTime.Text = "В режиме ""Номинальный"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifNomTime.Text = "In the Mode ""Nominal"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         dSummDifTime += dbl1
 
         Adr += 1
@@ -743,13 +743,13 @@ Partial Public Class SelbeTra
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
-        If tsmiRu.Checked = True Then lbDifXXTime.Text = "В режиме ""Холостой ход"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifXXTime.Text = "In the Mode ""Idle"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        dbl1 = ulongX * 4293918720D + [ulong]
+        If tsmiRu.Checked = True Then lbDifXXTime.Text = "В режиме ""Холостой ход"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifXXTime.Text = "In the Mode ""Idle"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         dSummDifTime += dbl1
 
-        If tsmiRu.Checked = True Then lbDifSummTime.Text = "Суммарный по 3 режимам: " & Format(CType(dSummDifTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifSummTime.Text = "Summary 3 modes: " & Format(CType(dSummDifTime / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbDifSummTime.Text = "Суммарный по 3 режимам: " & Format(dSummDifTime / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifSummTime.Text = "Summary 3 modes: " & Format(dSummDifTime / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
 
@@ -771,10 +771,10 @@ Partial Public Class SelbeTra
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         ' The negative-mode time share is shown but never added to dSummDifTime.
-        If tsmiRu.Checked = True Then lbDifOtrTime.Text = "В режиме ""Отрицательный"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifOtrTime.Text = "In the Mode ""Negative"": " & Format(CType(dbl1 / CType(3600000L, Decimal) * CType(100, Decimal), Decimal) / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbDifOtrTime.Text = "В режиме ""Отрицательный"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifOtrTime.Text = "In the Mode ""Negative"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
         Adr += 1
 
         VarBytes(0) = bufferEEPROM(Adr)
@@ -796,7 +796,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         ' Shown in hours with one decimal as raw / 3600000, so a raw 5400000 shows 1.5.
         If tsmiRu.Checked = True Then lbVmeshTime.Text = "Время в режиме ""Вмешательство"": " & Format(dbl1 / 3600000, "0.0") & " ч."
         If tsmiEn.Checked = True Then lbVmeshTime.Text = "Time in the Mode ""Intervention"": " & Format(dbl1 / 3600000, "0.0") & " h."
@@ -821,7 +821,7 @@ Partial Public Class SelbeTra
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
         ' This counter comes from the sequential block, not from the fixed indices 314 to 321 that
         ' supply dwf. The two are decoded separately and need not match.
         If tsmiRu.Checked = True Then lbWorkTime.Text = "Общее время работы: " & Format(dbl1 / 3600000, "0.0") & " ч."
@@ -847,7 +847,7 @@ Partial Public Class SelbeTra
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
         ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = CType(ulongX, Decimal) * CType(4293918720L, Decimal) + CType([ulong], Decimal)
+        dbl1 = ulongX * 4293918720D + [ulong]
 
         ' This is the last field of the block; its high word ends at Adr + 232.
         If tsmiRu.Checked = True Then lbVmeshInterfase.Text = "Вмешательство в интерфейс: " & Format(dbl1 / 1000000, "0.000") & " л."
