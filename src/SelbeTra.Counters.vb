@@ -21,7 +21,7 @@ Partial Public Class SelbeTra
     ''' </summary>
     Private Sub psVaribl(ByVal Adr As Integer)
         Dim VarBytes(3) As Byte
-        Dim [ulong] As UInt32
+        Dim uiLowWord As UInt32
 
         ' Adr points one byte before the first field. Every read increments it first, so each
         ' field starts right after the last byte of the one before.
@@ -38,9 +38,9 @@ Partial Public Class SelbeTra
         ' BitConverter uses the machine's byte order, which is little-endian on x86 and x64, so
         ' VarBytes(0) is the least significant byte. Each counter is stored as this low word
         ' followed by a high word.
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        Dim ulongX As UInt32
+        Dim uiHighWord As UInt32
 
         Adr += 1
 
@@ -52,20 +52,20 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        Dim dbl1 As Decimal
+        Dim dCounter As Decimal
         ' Combines the two words as high × 4293918720 + low. For example, high 1 and low 5 give
         ' 4293918725. Decimal is used because, with a high word near UInt32.MaxValue, the product
         ' is about 1.8E19. That is beyond Int64 but exact in Decimal. Every counter below is
         ' combined with this same formula.
-        dbl1 = ulongX * 4293918720D + [ulong]
+        dCounter = uiHighWord * 4293918720D + uiLowWord
         ' Volumes are shown as the raw count divided by 1000000 with three decimals, so 1234567 is
         ' shown as 1.235. The English line runs second, so if both language items are checked the
         ' English text wins. If neither is checked, the label keeps its previous text; this holds
         ' for every label in the method.
-        If tsmiRu.Checked = True Then lbPodNakr.Text = "Объем в режиме ""Накрутка"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbPodNakr.Text = "Volume in the Mode ""Cheat"": " & Format(dbl1 / 1000000, "0.000")
+        If tsmiRu.Checked = True Then lbPodNakr.Text = "Объем в режиме ""Накрутка"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbPodNakr.Text = "Volume in the Mode ""Cheat"": " & Format(dCounter / 1000000, "0.000")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -75,7 +75,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -85,14 +85,14 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbPodPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbPodPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dbl1 / 1000000, "0.000")
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbPodPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbPodPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dCounter / 1000000, "0.000")
         ' dSummPod is assigned here, not added to, so the total restarts on every call. The
         ' "Cheat" volume above is left out; only overload, nominal and idle are summed.
-        dSummPod = dbl1
+        dSummPod = dCounter
 
 
         Adr += 1
@@ -103,7 +103,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -113,22 +113,12 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbPodNom.Text = "Объем в режиме ""Номинальный"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbPodNom.Text = "Volume in the Mode ""Nominal"": " & Format(dbl1 / 1000000, "0.000")
-        dSummPod += dbl1
-
-        Adr += 1
-        VarBytes(0) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(1) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(2) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbPodNom.Text = "Объем в режиме ""Номинальный"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbPodNom.Text = "Volume in the Mode ""Nominal"": " & Format(dCounter / 1000000, "0.000")
+        dSummPod += dCounter
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -138,12 +128,22 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbPodXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbPodXX.Text = "Volume in the Mode ""Idle"": " & Format(dbl1 / 1000000, "0.000")
-        dSummPod += dbl1
+        Adr += 1
+        VarBytes(0) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(1) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(2) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(3) = bufferEEPROM(Adr)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbPodXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbPodXX.Text = "Volume in the Mode ""Idle"": " & Format(dCounter / 1000000, "0.000")
+        dSummPod += dCounter
 
         ' The total uses the same divide-by-1000000 scale as the rows, so it equals the sum of the
         ' three shown rows before rounding.
@@ -157,16 +157,16 @@ Partial Public Class SelbeTra
         VarBytes(1) = bufferEEPROM(315)
         VarBytes(2) = bufferEEPROM(316)
         VarBytes(3) = bufferEEPROM(317)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
         VarBytes(0) = bufferEEPROM(318)
         VarBytes(1) = bufferEEPROM(319)
         VarBytes(2) = bufferEEPROM(320)
         VarBytes(3) = bufferEEPROM(321)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
+        dCounter = uiHighWord * 4293918720D + uiLowWord
         ' Example: a raw count of 36000000 gives dwf = 10.
-        Dim dwf As Decimal = dbl1 / 3600000
+        Dim dwf As Decimal = dCounter / 3600000
         ' A zero base would make every percentage below divide by zero and throw
         ' DivideByZeroException. The fallback equals 1000 / 3600000, the value a raw count of 1000
         ' would give.
@@ -187,7 +187,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
 
         Adr += 1
@@ -198,13 +198,13 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = ulongX * 4293918720D + [ulong]
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
         ' Time share is shown with two decimals as raw / 3600000 × 100 / dwf, the same hours as
         ' dwf. With raw 3600000 and dwf 10, this shows 10.00. All supply and return time rows and
         ' their totals use the 3600000 divisor.
-        If tsmiRu.Checked = True Then lbPodNakrTime.Text = "В режиме ""Накрутка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodNakrTime.Text = "In the Mode ""Cheat"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbPodNakrTime.Text = "В режиме ""Накрутка"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodNakrTime.Text = "In the Mode ""Cheat"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
 
@@ -216,7 +216,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
 
         Adr += 1
@@ -227,14 +227,14 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbPodPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodPeregrTime.Text = "In the Mode ""Overload"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbPodPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodPeregrTime.Text = "In the Mode ""Overload"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
         ' dSummPodTime is reset here and then accumulates overload, nominal and idle times only,
         ' matching the "3 modes" label. The cheat time above is not included.
-        dSummPodTime = dbl1
+        dSummPodTime = dCounter
 
         Adr += 1
 
@@ -246,7 +246,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
 
         Adr += 1
@@ -257,12 +257,12 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbPodNomTime.Text = "В режиме ""Номинальный"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodNomTime.Text = "In the Mode ""Nominal"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        dSummPodTime += dbl1
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbPodNomTime.Text = "В режиме ""Номинальный"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodNomTime.Text = "In the Mode ""Nominal"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        dSummPodTime += dCounter
 
         Adr += 1
 
@@ -274,7 +274,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
 
         Adr += 1
@@ -285,12 +285,12 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbPodXXTime.Text = "В режиме ""Холостой ход"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbPodXXTime.Text = "In the Mode ""Idle"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        dSummPodTime += dbl1
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbPodXXTime.Text = "В режиме ""Холостой ход"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbPodXXTime.Text = "In the Mode ""Idle"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        dSummPodTime += dCounter
 
         ' Same scale as the individual rows, so the shown total equals the sum of the three rows
         ' before rounding.
@@ -306,7 +306,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
 
         Adr += 1
@@ -317,21 +317,11 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbObrNakr.Text = "Объем в режиме ""Накрутка"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbObrNakr.Text = "Volume in the Mode ""Cheat"": " & Format(dbl1 / 1000000, "0.000")
-
-        Adr += 1
-        VarBytes(0) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(1) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(2) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbObrNakr.Text = "Объем в режиме ""Накрутка"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbObrNakr.Text = "Volume in the Mode ""Cheat"": " & Format(dCounter / 1000000, "0.000")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -341,14 +331,24 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbObrPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbObrPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dbl1 / 1000000, "0.000")
+        Adr += 1
+        VarBytes(0) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(1) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(2) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(3) = bufferEEPROM(Adr)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbObrPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbObrPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dCounter / 1000000, "0.000")
         ' The return-channel volume total is reset on each call like dSummPod, and again excludes
         ' the cheat volume.
-        dSummObr = dbl1
+        dSummObr = dCounter
 
 
         Adr += 1
@@ -359,7 +359,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -369,23 +369,12 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbObrNom.Text = "Объем в режиме ""Номинальный"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbObrNom.Text = "Volume in the Mode ""Nominal"": " & Format(dbl1 / 1000000, "0.000")
-        dSummObr += dbl1
-
-        Adr += 1
-        VarBytes(0) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(1) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(2) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
-
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbObrNom.Text = "Объем в режиме ""Номинальный"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbObrNom.Text = "Volume in the Mode ""Nominal"": " & Format(dCounter / 1000000, "0.000")
+        dSummObr += dCounter
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -395,12 +384,23 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbObrXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbObrXX.Text = "Volume in the Mode ""Idle"": " & Format(dbl1 / 1000000, "0.000")
-        dSummObr += dbl1
+
+        Adr += 1
+        VarBytes(0) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(1) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(2) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(3) = bufferEEPROM(Adr)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbObrXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbObrXX.Text = "Volume in the Mode ""Idle"": " & Format(dCounter / 1000000, "0.000")
+        dSummObr += dCounter
 
         If tsmiRu.Checked = True Then lbObrSumm.Text = "Суммарный объем: " & Format(dSummObr / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbObrSumm.Text = "Total Volume: " & Format(dSummObr / 1000000, "0.000")
@@ -413,7 +413,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -423,21 +423,11 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = ulongX * 4293918720D + [ulong]
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
 
-        If tsmiRu.Checked = True Then lbObrNakrTime.Text = "В режиме ""Накрутка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrNakrTime.Text = "In the Mode ""Cheat"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-
-        Adr += 1
-        VarBytes(0) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(1) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(2) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        If tsmiRu.Checked = True Then lbObrNakrTime.Text = "В режиме ""Накрутка"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrNakrTime.Text = "In the Mode ""Cheat"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -447,14 +437,24 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbObrPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrPeregrTime.Text = "In the Mode ""Overload"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        Adr += 1
+        VarBytes(0) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(1) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(2) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(3) = bufferEEPROM(Adr)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbObrPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrPeregrTime.Text = "In the Mode ""Overload"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
         ' dSummObrTime is reset here and sums overload, nominal and idle times; the cheat time is
         ' left out.
-        dSummObrTime = dbl1
+        dSummObrTime = dCounter
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -464,33 +464,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
-
-
-        Adr += 1
-        VarBytes(0) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(1) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(2) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbObrNomTime.Text = "В режиме ""Номинальный"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrNomTime.Text = "In the Mode ""Nominal"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        dSummObrTime += dbl1
-
-        Adr += 1
-        VarBytes(0) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(1) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(2) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
 
         Adr += 1
@@ -501,13 +475,39 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbObrXXTime.Text = "В режиме ""Холостой ход"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbObrXXTime.Text = "In the Mode ""Idle"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbObrNomTime.Text = "В режиме ""Номинальный"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrNomTime.Text = "In the Mode ""Nominal"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        dSummObrTime += dCounter
 
-        dSummObrTime += dbl1
+        Adr += 1
+        VarBytes(0) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(1) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(2) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(3) = bufferEEPROM(Adr)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
+
+
+        Adr += 1
+        VarBytes(0) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(1) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(2) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(3) = bufferEEPROM(Adr)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbObrXXTime.Text = "В режиме ""Холостой ход"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbObrXXTime.Text = "In the Mode ""Idle"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+
+        dSummObrTime += dCounter
 
         If tsmiRu.Checked = True Then lbObrSummTime.Text = "Суммарный по 3 режимам: " & Format(dSummObrTime / 3600000 * 100 / dwf, "0.00")
         If tsmiEn.Checked = True Then lbObrSummTime.Text = "Summary 3 modes: " & Format(dSummObrTime / 3600000 * 100 / dwf, "0.00")
@@ -521,7 +521,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
 
         Adr += 1
@@ -532,21 +532,11 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbDifNakr.Text = "Объем в режиме ""Накрутка"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbDifNakr.Text = "Volume in the Mode ""Cheat"": " & Format(dbl1 / 1000000, "0.000")
-
-        Adr += 1
-        VarBytes(0) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(1) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(2) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbDifNakr.Text = "Объем в режиме ""Накрутка"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbDifNakr.Text = "Volume in the Mode ""Cheat"": " & Format(dCounter / 1000000, "0.000")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -556,14 +546,24 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbDifPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbDifPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dbl1 / 1000000, "0.000")
+        Adr += 1
+        VarBytes(0) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(1) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(2) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(3) = bufferEEPROM(Adr)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbDifPeregr.Text = "Объем в режиме ""Перегрузка"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbDifPeregr.Text = "Volume in the Mode ""Overload"": " & Format(dCounter / 1000000, "0.000")
         ' The differential channel has five volume counters in order: cheat, overload, nominal,
         ' idle and negative. Only the middle three go into dSummDif.
-        dSummDif = dbl1
+        dSummDif = dCounter
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -573,7 +573,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -583,22 +583,12 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbDifNom.Text = "Объем в режиме ""Номинальный"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbDifNom.Text = "Volume in the Mode ""Nominal"": " & Format(dbl1 / 1000000, "0.000")
-        dSummDif += dbl1
-
-        Adr += 1
-        VarBytes(0) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(1) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(2) = bufferEEPROM(Adr)
-        Adr += 1
-        VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbDifNom.Text = "Объем в режиме ""Номинальный"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbDifNom.Text = "Volume in the Mode ""Nominal"": " & Format(dCounter / 1000000, "0.000")
+        dSummDif += dCounter
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -608,12 +598,22 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbDifXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbDifXX.Text = "Volume in the Mode ""Idle"": " & Format(dbl1 / 1000000, "0.000")
-        dSummDif += dbl1
+        Adr += 1
+        VarBytes(0) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(1) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(2) = bufferEEPROM(Adr)
+        Adr += 1
+        VarBytes(3) = bufferEEPROM(Adr)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbDifXX.Text = "Объем в режиме ""Холостой ход"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbDifXX.Text = "Volume in the Mode ""Idle"": " & Format(dCounter / 1000000, "0.000")
+        dSummDif += dCounter
 
         If tsmiRu.Checked = True Then lbDifSumm.Text = "Суммарный объем: " & Format(dSummDif / 1000000, "0.000")
         If tsmiEn.Checked = True Then lbDifSumm.Text = "Total Volume: " & Format(dSummDif / 1000000, "0.000")
@@ -630,7 +630,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -640,13 +640,13 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
+        dCounter = uiHighWord * 4293918720D + uiLowWord
         ' The negative-mode volume is read after the total has been shown, and it is never added
         ' to dSummDif.
-        If tsmiRu.Checked = True Then lbDifOtr.Text = "Объем в режиме ""Отрицательный"": " & Format(dbl1 / 1000000, "0.000")
-        If tsmiEn.Checked = True Then lbDifOtr.Text = "Volume in the Mode ""Negative"": " & Format(dbl1 / 1000000, "0.000")
+        If tsmiRu.Checked = True Then lbDifOtr.Text = "Объем в режиме ""Отрицательный"": " & Format(dCounter / 1000000, "0.000")
+        If tsmiEn.Checked = True Then lbDifOtr.Text = "Volume in the Mode ""Negative"": " & Format(dCounter / 1000000, "0.000")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -656,7 +656,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -666,13 +666,13 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = ulongX * 4293918720D + [ulong]
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
         ' Differential time shares are computed as raw / 3600000 × 100 / dwf, so raw 3600000 with
         ' dwf 10 shows 10.00. All five differential time rows and their total use the 3600000
         ' divisor.
-        If tsmiRu.Checked = True Then lbDifNakrTime.Text = "В режиме ""Накрутка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifNakrTime.Text = "In the Mode ""Cheat"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbDifNakrTime.Text = "В режиме ""Накрутка"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifNakrTime.Text = "In the Mode ""Cheat"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -682,7 +682,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -692,13 +692,13 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbDifPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifPeregrTime.Text = "In the Mode ""Overload"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbDifPeregrTime.Text = "В режиме ""Перегрузка"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifPeregrTime.Text = "In the Mode ""Overload"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
         ' dSummDifTime is reset here and sums overload, nominal and idle times only. Neither the
         ' cheat time above nor the negative time below is included.
-        dSummDifTime = dbl1
+        dSummDifTime = dCounter
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -708,7 +708,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -718,11 +718,11 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbDifNomTime.Text = "В режиме ""Номинальный"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifNomTime.Text = "In the Mode ""Nominal"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        dSummDifTime += dbl1
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbDifNomTime.Text = "В режиме ""Номинальный"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifNomTime.Text = "In the Mode ""Nominal"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        dSummDifTime += dCounter
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -732,7 +732,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -742,11 +742,11 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = ulongX * 4293918720D + [ulong]
-        If tsmiRu.Checked = True Then lbDifXXTime.Text = "В режиме ""Холостой ход"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifXXTime.Text = "In the Mode ""Idle"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        dSummDifTime += dbl1
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
+        If tsmiRu.Checked = True Then lbDifXXTime.Text = "В режиме ""Холостой ход"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifXXTime.Text = "In the Mode ""Idle"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        dSummDifTime += dCounter
 
         If tsmiRu.Checked = True Then lbDifSummTime.Text = "Суммарный по 3 режимам: " & Format(dSummDifTime / 3600000 * 100 / dwf, "0.00")
         If tsmiEn.Checked = True Then lbDifSummTime.Text = "Summary 3 modes: " & Format(dSummDifTime / 3600000 * 100 / dwf, "0.00")
@@ -760,7 +760,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -770,11 +770,11 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = ulongX * 4293918720D + [ulong]
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
         ' The negative-mode time share is shown but never added to dSummDifTime.
-        If tsmiRu.Checked = True Then lbDifOtrTime.Text = "В режиме ""Отрицательный"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
-        If tsmiEn.Checked = True Then lbDifOtrTime.Text = "In the Mode ""Negative"": " & Format(dbl1 / 3600000 * 100 / dwf, "0.00")
+        If tsmiRu.Checked = True Then lbDifOtrTime.Text = "В режиме ""Отрицательный"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
+        If tsmiEn.Checked = True Then lbDifOtrTime.Text = "In the Mode ""Negative"": " & Format(dCounter / 3600000 * 100 / dwf, "0.00")
         Adr += 1
 
         VarBytes(0) = bufferEEPROM(Adr)
@@ -784,7 +784,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -794,12 +794,12 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
+        dCounter = uiHighWord * 4293918720D + uiLowWord
         ' Shown in hours with one decimal as raw / 3600000, so a raw 5400000 shows 1.5.
-        If tsmiRu.Checked = True Then lbVmeshTime.Text = "Время в режиме ""Вмешательство"": " & Format(dbl1 / 3600000, "0.0") & " ч."
-        If tsmiEn.Checked = True Then lbVmeshTime.Text = "Time in the Mode ""Intervention"": " & Format(dbl1 / 3600000, "0.0") & " h."
+        If tsmiRu.Checked = True Then lbVmeshTime.Text = "Время в режиме ""Вмешательство"": " & Format(dCounter / 3600000, "0.0") & " ч."
+        If tsmiEn.Checked = True Then lbVmeshTime.Text = "Time in the Mode ""Intervention"": " & Format(dCounter / 3600000, "0.0") & " h."
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -809,7 +809,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -819,13 +819,13 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
 
-        dbl1 = ulongX * 4293918720D + [ulong]
+        dCounter = uiHighWord * 4293918720D + uiLowWord
         ' This counter comes from the sequential block, not from the fixed indices 314 to 321 that
         ' supply dwf. The two are decoded separately and need not match.
-        If tsmiRu.Checked = True Then lbWorkTime.Text = "Общее время работы: " & Format(dbl1 / 3600000, "0.0") & " ч."
-        If tsmiEn.Checked = True Then lbWorkTime.Text = "Total Time of Work: " & Format(dbl1 / 3600000, "0.0") & " h."
+        If tsmiRu.Checked = True Then lbWorkTime.Text = "Общее время работы: " & Format(dCounter / 3600000, "0.0") & " ч."
+        If tsmiEn.Checked = True Then lbWorkTime.Text = "Total Time of Work: " & Format(dCounter / 3600000, "0.0") & " h."
 
         Adr += 1
 
@@ -836,7 +836,7 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        [ulong] = BitConverter.ToUInt32(VarBytes, 0)
+        uiLowWord = BitConverter.ToUInt32(VarBytes, 0)
 
         Adr += 1
         VarBytes(0) = bufferEEPROM(Adr)
@@ -846,12 +846,12 @@ Partial Public Class SelbeTra
         VarBytes(2) = bufferEEPROM(Adr)
         Adr += 1
         VarBytes(3) = bufferEEPROM(Adr)
-        ulongX = BitConverter.ToUInt32(VarBytes, 0)
-        dbl1 = ulongX * 4293918720D + [ulong]
+        uiHighWord = BitConverter.ToUInt32(VarBytes, 0)
+        dCounter = uiHighWord * 4293918720D + uiLowWord
 
         ' This is the last field of the block; its high word ends at Adr + 232.
-        If tsmiRu.Checked = True Then lbVmeshInterfase.Text = "Вмешательство в интерфейс: " & Format(dbl1 / 1000000, "0.000") & " л."
-        If tsmiEn.Checked = True Then lbVmeshInterfase.Text = "Intervention  in the Interface: " & Format(dbl1 / 1000000, "0.000") & " l."
+        If tsmiRu.Checked = True Then lbVmeshInterfase.Text = "Вмешательство в интерфейс: " & Format(dCounter / 1000000, "0.000") & " л."
+        If tsmiEn.Checked = True Then lbVmeshInterfase.Text = "Intervention  in the Interface: " & Format(dCounter / 1000000, "0.000") & " l."
     End Sub
 
 End Class
