@@ -819,7 +819,7 @@ Partial Public Class SelbeTra
             ' machine's byte order, which is little-endian on Windows with .NET Framework, so the
             ' first byte of each group is the lowest.
             Dim b_bteArr(3) As Byte
-            Dim int_t2, int_tipChamber, int_t4, int_Impet As Integer
+            Dim int_t2, int_obem, int_t4, int_Impet As Integer
             Dim int_t1, int_t3 As UInt32
             Dim uint_statusDatcika As UInt32
             Dim float_temperaturaPodachi, float_temperaturaObratki As Single
@@ -830,7 +830,7 @@ Partial Public Class SelbeTra
                 b_bteArr(1) = bufferRXWorkKline(4)
                 b_bteArr(2) = bufferRXWorkKline(5)
                 b_bteArr(3) = bufferRXWorkKline(6)
-                int_tipChamber = BitConverter.ToInt32(b_bteArr, 0)
+                int_obem = BitConverter.ToInt32(b_bteArr, 0)
 
                 b_bteArr(0) = bufferRXWorkKline(7)
                 b_bteArr(1) = bufferRXWorkKline(8)
@@ -994,9 +994,9 @@ Partial Public Class SelbeTra
                         ' The volume counter is plotted in units of 1/1000000. iTekObem is updated
                         ' only while this checkbox is checked. With it unchecked, the
                         ' accumulated-volume label keeps showing the last stored value.
-                        If int_tipChamber <> 0 Then
-                            Line4.Add(iX, (int_tipChamber / 1000000))
-                            iTekObem = int_tipChamber
+                        If int_obem <> 0 Then
+                            Line4.Add(iX, (int_obem / 1000000))
+                            iTekObem = int_obem
                         Else
                             Line4.Add(iX, 0)
                             iTekObem = 0
@@ -1095,18 +1095,18 @@ Partial Public Class SelbeTra
         If bufferRXWorkKline(2) = &H75 Then
             Try
                 Dim b_bteArr(3) As Byte
-                Dim int_mshvm, int_t2 As Integer
+                Dim int_vmeshTime, int_t2 As Integer
                 b_bteArr(0) = bufferRXWorkKline(27)
                 b_bteArr(1) = bufferRXWorkKline(28)
                 b_bteArr(2) = bufferRXWorkKline(29)
                 b_bteArr(3) = bufferRXWorkKline(30)
-                int_mshvm = BitConverter.ToInt32(b_bteArr, 0)
+                int_vmeshTime = BitConverter.ToInt32(b_bteArr, 0)
                 If tsmiRu.Checked = True Then
                     ' Seconds are shown as hours. For example, 5400 gives 1.5.
-                    lbVmeshTime.Text = "Время в режиме ""Вмешательство"": " + Format(int_mshvm / 3600, "0.0") + " ч."
+                    lbVmeshTime.Text = "Время в режиме ""Вмешательство"": " + Format(int_vmeshTime / 3600, "0.0") + " ч."
                 End If
                 If tsmiEn.Checked = True Then
-                    lbVmeshTime.Text = "Time in the Mode ""Intervention"": " + Format(int_mshvm / 3600, "0.0") + " h."
+                    lbVmeshTime.Text = "Time in the Mode ""Intervention"": " + Format(int_vmeshTime / 3600, "0.0") + " h."
                 End If
 
                 b_bteArr(0) = bufferRXWorkKline(31)
