@@ -29,7 +29,7 @@ Public Class ConnectTests
     <Fact>
     Public Sub AnUnknownTypeShowsTheModelAsNotDefined()
         Using s As New Session("--type 01")
-            s.WaitFor(Function() s.OnUi(Function() s.Form.lbModel.Text) = "Модель: Не определена!")
+            Session.WaitFor(Function() s.OnUi(Function() s.Form.lbModel.Text) = "Модель: Не определена!")
             Assert.Equal("Серийный номер: XX123456", s.OnUi(Function() s.Form.lbSerNom.Text))
         End Using
     End Sub

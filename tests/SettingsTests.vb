@@ -9,7 +9,7 @@ Public Class SettingsTests
             Dim press = Sub(button As Windows.Forms.Button, index As Integer)
                             Dim since = s.MeterLines().Length
                             s.Click(button)
-                            s.WaitFor(Function() s.MeterLines().Skip(since).Any(Function(l) l.StartsWith("65 0" & index)))
+                            Session.WaitFor(Function() s.MeterLines().Skip(since).Any(Function(l) l.StartsWith("65 0" & index)))
                         End Sub
             s.OnUi(Sub() f.rbNomKoeff.Checked = True)
             press(f.btnUpPodKoeff, 1)

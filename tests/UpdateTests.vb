@@ -26,8 +26,8 @@ Public Class UpdateTests
             s.WaitForRead()
             s.Click(f.btnUpdate)
             s.Answer("Open", Firmware(s.Folder, "update.cod", &H11, 11))
-            s.WaitFor(Function() s.OnUi(Function() f.ProgressBar1.Value) > 0)
-            s.WaitFor(Function() s.OnUi(Function() f.rtbTemp.Text).Contains("Обновление прошло успешно."))
+            Session.WaitFor(Function() s.OnUi(Function() f.ProgressBar1.Value) > 0)
+            Session.WaitFor(Function() s.OnUi(Function() f.rtbTemp.Text).Contains("Обновление прошло успешно."))
             Dim log = s.OnUi(Function() f.rtbTemp.Text)
             For Each line In {"Loader: 3.0", "Тип устройства: 17", "Версия аппаратной части: 11", "Версия загрузчика в устройстве: 30",
                               "Прошивка для типа устройства: 17", "Прошивка для версии загрузчика: 30", "Версия загружаемой прошивки: 22",

@@ -6,16 +6,16 @@ Public Class ValuesTests
         Using s As New Session("--supply 250.5 --return 60 --intervention")
             Dim f = s.Form
             s.OnUi(Sub() f.TabControl1.SelectedTab = f.TabPage3)
-            s.WaitFor(Function() s.OnUi(Function() f.lbReshimrabotyTek.Text) = "Текущий режим работы: Перегрузка")
+            Session.WaitFor(Function() s.OnUi(Function() f.lbReshimrabotyTek.Text) = "Текущий режим работы: Перегрузка")
             Assert.Equal({"Скорость потока камеры подачи: 250.5", "Скорость потока камеры обратки: 60.0", "Скорость потока отбора: 190.5",
                           "Температура камеры подачи: 45.5", "Температура камеры обратки: 38.5", "Датчик вмешательства: Вкл."},
                          s.OnUi(Function() {f.cbSpeedPod.Text, f.cbSpeedObr.Text, f.cbSpeedDif.Text, f.lbTemperPod.Text, f.lbTemperObr.Text, f.lbVmeshetelstvoDat.Text}))
             Dim points = Function() {f.Line1, f.Line2, f.Line3, f.Line4}.Select(Function(l) l.XValues.Count).ToArray()
             Dim first = s.OnUi(points)
             Assert.True(first.All(Function(n) n = first(0)))
-            s.WaitFor(Function() s.OnUi(points)(0) > first(0))
+            Session.WaitFor(Function() s.OnUi(points)(0) > first(0))
             s.OnUi(Sub() f.cbSpeedObr.Checked = False)
-            s.WaitFor(Function() s.OnUi(points)(0) > first(0) + 1)
+            Session.WaitFor(Function() s.OnUi(points)(0) > first(0) + 1)
             Dim unchecked = s.OnUi(points)
             Assert.Equal({unchecked(0), 0, unchecked(0), unchecked(0)}, unchecked)
             Assert.False(s.OnUi(Function() f.Line2.Active))
@@ -31,10 +31,10 @@ Public Class ValuesTests
         Using s As New Session("--supply 101 --return 100")
             Dim f = s.Form
             s.OnUi(Sub() f.TabControl1.SelectedTab = f.TabPage3)
-            s.WaitFor(Function() Session.Number(s.OnUi(Function() f.cbObemDif.Text)) >= 0.001D)
+            Session.WaitFor(Function() Session.Number(s.OnUi(Function() f.cbObemDif.Text)) >= 0.001D)
             s.OnUi(Sub() f.btnObnulit.PerformClick())
-            s.WaitFor(Function() s.OnUi(Function() f.cbObemDif.Text) = "Накопленный объем: 0.000")
-            s.WaitFor(Function() Session.Number(s.OnUi(Function() f.cbObemDif.Text)) >= 0.001D)
+            Session.WaitFor(Function() s.OnUi(Function() f.cbObemDif.Text) = "Накопленный объем: 0.000")
+            Session.WaitFor(Function() Session.Number(s.OnUi(Function() f.cbObemDif.Text)) >= 0.001D)
         End Using
     End Sub
 
@@ -43,9 +43,9 @@ Public Class ValuesTests
         Using s As New Session("--supply 300 --return 100")
             Dim f = s.Form
             Dim overload = Function() {f.lbDifPeregr, f.lbPodPeregr, f.lbObrPeregr}.Select(Function(l) Session.Number(l.Text)).ToArray()
-            s.WaitFor(Function() s.OnUi(overload).All(Function(v) v > 0))
+            Session.WaitFor(Function() s.OnUi(overload).All(Function(v) v > 0))
             Dim first = s.OnUi(overload)
-            s.WaitFor(Function() s.OnUi(overload).Zip(first, Function(now, before) now > before).All(Function(grew) grew))
+            Session.WaitFor(Function() s.OnUi(overload).Zip(first, Function(now, before) now > before).All(Function(grew) grew))
             Assert.All(s.OnUi(Function() {f.lbDifXX, f.lbDifNom, f.lbPodXX, f.lbPodNom, f.lbObrXX, f.lbObrNom, f.lbDifXXTime, f.lbDifNomTime, f.lbPodNomTime}.Select(Function(l) l.Text).ToArray()),
                        Sub(text) Assert.Equal(0D, Session.Number(text)))
             ' The total time comes in a reply before the mode times, so a share may run a second ahead.
