@@ -18,16 +18,8 @@ Partial Public Class SelbeTra
     Dim VerFirm As UInteger
     Dim VerProt As UInteger
     Dim VerConfig As UInteger
-    ''' <summary>
-    ''' Both tables are Nothing until created, so columns and rows cannot be added to them before
-    ''' that.
-    ''' </summary>
     Dim DTPod As DataTable
     Dim DTObr As DataTable
-    ''' <summary>
-    ''' Decimal holds base-10 fractions exactly, so running totals built from many small additions
-    ''' do not drift the way Single or Double sums would. These start at 0D until assigned.
-    ''' </summary>
     Dim dSummPod As Decimal
     Dim dSummObr As Decimal
     Dim dSummDif As Decimal
@@ -36,22 +28,8 @@ Partial Public Class SelbeTra
     Dim dSummObrTime As Decimal
     Dim dSummDifTime As Decimal
     Dim iX As UInteger
-    ''' <summary>
-    ''' Single keeps only about seven significant digits, so a value stored here and shown back can
-    ''' differ in its last digits from what was entered.
-    ''' </summary>
     Dim sNomKoeffKorrZnach As Single
-    ''' <summary>
-    ''' The designer places non-visual components such as timers, the serial port and dialogs into
-    ''' this container so that disposing the container releases them together.
-    ''' </summary>
     Private components As System.ComponentModel.IContainer
-    ''' <summary>
-    ''' The WithEvents fields below are maintained by the Windows Forms designer. Handlers attached
-    ''' with a Handles clause follow whatever object the field currently holds, so assigning a new
-    ''' control to one of these fields rewires its handlers. Hand edits to these declarations may be
-    ''' lost when the designer regenerates the file.
-    ''' </summary>
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
@@ -63,25 +41,9 @@ Partial Public Class SelbeTra
     Friend WithEvents lbVerFirm As System.Windows.Forms.Label
     Friend WithEvents lbDataKalibr As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Windows Forms timers tick on the UI thread through the message loop, so Tick handlers may
-    ''' update controls directly. A Tick handler that blocks, for example by waiting on the serial
-    ''' port, freezes the whole window until it returns. Interval must be greater than zero.
-    ''' </summary>
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
-    ''' <summary>
-    ''' SerialPort raises DataReceived and ErrorReceived on a thread-pool thread, not the UI thread,
-    ''' so their handlers must marshal through Invoke or BeginInvoke before touching any control on
-    ''' this form. Opening the port throws UnauthorizedAccessException while another process holds
-    ''' the same COM port, and only one SerialPort object may hold it open at a time.
-    ''' </summary>
     Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
-    ''' <summary>
-    ''' Identifiers may contain Cyrillic letters in Visual Basic. The file must be saved in an
-    ''' encoding that keeps them, such as UTF-8, or every Handles clause and reference to these
-    ''' names stops compiling.
-    ''' </summary>
     Friend WithEvents НастройкиToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiCOMPort As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
@@ -137,10 +99,6 @@ Partial Public Class SelbeTra
     Friend WithEvents btnSaveKonfig2 As System.Windows.Forms.Button
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents tsslbStatus As System.Windows.Forms.ToolStripStatusLabel
-    ''' <summary>
-    ''' A progress bar's Value must stay between Minimum and Maximum. Setting it outside that range
-    ''' throws ArgumentOutOfRangeException, so scale progress to the bar's range before assigning.
-    ''' </summary>
     Friend WithEvents tsspsProgress As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
     Friend WithEvents lbVmeshInterfase As System.Windows.Forms.Label
